@@ -1,0 +1,59 @@
+Imports MyGeneration.dOOdads
+Namespace PelviVio
+Public Class PrintPreferences
+    Inherits _PrintPreferences
+    Private _time As Integer = 10
+    Private Shared _cache As Dictionary(Of String, PrintPreferences) = New Dictionary(Of String, PrintPreferences)()
+    Function DataTable()
+        Return MyBase.DataTable
+    End Function
+
+    Public Overloads Shared Sub ClearCache()
+        _cache = New Dictionary(Of String, PrintPreferences)()
+    End Sub
+
+    Public Overloads Function LoadPrintPreferencesByBidId(_id As Integer, Optional byPass As Boolean = False) As Boolean
+
+        Dim key As String = (_id.ToString & "-") + CalcExpiration.ToString()
+        If _cache.Count > 0 Then
+            RemoveByTime()
+        End If
+        If _cache.ContainsKey(key) AndAlso byPass = False Then
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            Return (MyBase.DataTable.Rows.Count > 0)
+        Else
+            Dim result As Boolean = MyBase.LoadFromRawSql("Select * from PrintPreferences where [BidId]={0}", _id)
+            If byPass = False Then
+                _cache.Add(key, Me)
+            Else
+                If _cache.ContainsKey(key) Then
+                    _cache.Remove(key)
+                End If
+            End If
+            Return result
+        End If
+
+    End Function
+    Private Function CalcExpiration() As Integer
+        Return (((Now.Hour * 60) + Now.Minute) / _time)
+    End Function
+
+    Public Sub RemoveByTime()
+
+        SyncLock _cache
+            ' this should prevent removing twice the same key
+            Dim ks(_cache.Count - 1) As String
+            _cache.Keys.CopyTo(ks, 0)
+
+            For Each s As String In ks
+                If (Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1))) > 1) Then
+                    _cache.Remove(s)
+                End If
+            Next
+
+        End SyncLock
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,7 @@
+Namespace PelviVio
+Public Class TaxRegion
+	Inherits Data._TaxRegion
+
+
+End Class
+End Namespace

@@ -1,0 +1,6 @@
+Namespace PelviVio
+Public Class TaxValue
+	Inherits Data._TaxValue
+
+End Class
+End Namespace

@@ -1,0 +1,5 @@
+Imports Microsoft.VisualBasic
+
+Public Class cache
+
+End Class
