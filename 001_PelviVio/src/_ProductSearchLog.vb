@@ -329,6 +329,7 @@ Public MustInherit Class _ProductSearchLog
 		End Sub
 
 		Private _entity As BusinessEntity
+		Private _tearOff As TearOffAggregateParameter
 	#Region "AggregateParameter TearOff's"
 	''' <summary>
 	''' Every read here adds a new aggregate on the column. This allows, for example, both a

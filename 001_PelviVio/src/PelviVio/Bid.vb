@@ -26,7 +26,7 @@ Public Class Bid
                     _cache.Keys.CopyTo(keys, 0)
 
                     For Each searchKey As String In keys
-                        Dim id As Integer = CType(searchKey.Substring(searchKey.LastIndexOf("-") + 1), Integer)
+                        Dim id As Integer = CType(searchKey.Substring(0, searchKey.IndexOf("-")), Integer)
 
                         If dr("BidId") = id Then
                             _cache.Remove(searchKey)
@@ -94,6 +94,7 @@ Public Class Bid
 
 
         bidOld.LoadByPrimaryKey(BidId)
+        bidOld.Duplicate()
 
         bidOld.JoAddr = cli.s_CoAddress
         bidOld.JoCity = cli.s_CoCity
@@ -112,7 +113,6 @@ Public Class Bid
             bidOld.CampusId = oCampus.CampusId
         End If
 
-        bidOld.Duplicate()
         bidOld.BidName = BidName
         If bidOld.ClientNum <> ClientId Then
             bidOld.CampusId = oCampus.CampusId

@@ -118,7 +118,7 @@ Public Class BidItems
             ' Readers get a Copy() of the cached table, so edits to the rows returned here do not
             ' reach the table held in the cache. On a hit the result is whether the cached table
             ' has any rows.
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
             Dim sqlString As String = String.Concat("SELECT bi.*, (SELECT [dbo].HasBidRoomNote(bi.BidId, bi.RoomName)) AS HasRoomNote_C, (SELECT [dbo].HasBidItemPurchaseNote(bi.BidItemId)) AS HasPurchaseNote_C, CAST(CASE WHEN (ISNULL([AdHocBidId], 0) > 0) THEN 1 ELSE 0 END AS bit) AS IsAdHocItem ",
@@ -162,7 +162,7 @@ Public Class BidItems
 
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -194,7 +194,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -249,7 +249,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -278,7 +278,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -309,7 +309,7 @@ Public Class BidItems
 
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -338,7 +338,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -367,7 +367,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -396,7 +396,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -425,7 +425,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -457,7 +457,7 @@ Public Class BidItems
         End If
 
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
             ' IsNull on both sides lets a null or empty sPhase match items whose Phase is null or
@@ -488,7 +488,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 
@@ -693,7 +693,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
             ' Each Is...Status column is the database function's own value. The matching Is... bit
@@ -795,7 +795,7 @@ Public Class BidItems
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
             Dim SqlString As String
@@ -1063,7 +1063,7 @@ Public Class BidItems
     ''' Replaces the table without running a query; the cache is not touched.
     ''' </summary>
     Public Sub SetDataTable(ByVal dt As DataTable)
-        Me.DataTable = dt
+        MyBase.DataTable = dt
     End Sub
 
     Public Function LoadAll(Optional ByVal byPass As Boolean = False) As Boolean
@@ -1078,7 +1078,7 @@ Public Class BidItems
 
         If _cache.ContainsKey(selfKey) AndAlso Not byPass Then
 
-            Me.DataTable = _cache(selfKey).DataTable().Copy()
+            MyBase.DataTable = _cache(selfKey).DataTable().Copy()
             Return Me.DataTable.Rows.Count > 0
         Else
 

@@ -7,7 +7,7 @@ Namespace PelviVio
 ''' "&lt;lookup value&gt;-&lt;time slot&gt;".
 ''' </summary>
 Public Class LabelMapping
-    Inherits Global.PelviVio.Data._LabelMapping   'DO NOT REMOVE THIS ANNOTATION Default-Page Inherits PelviVio.Data._Default
+    Inherits Global.PelviVio._LabelMapping   'DO NOT REMOVE THIS ANNOTATION Default-Page Inherits PelviVio.Data._Default
 
     ''' <summary>
     ''' Shared by all instances. The values are the instances that did the load, so later hits

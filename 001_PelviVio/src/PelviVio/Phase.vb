@@ -33,7 +33,7 @@ Public Class Phase
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
             Return MyBase.DataTable.Rows.Count > 0
         Else
-            Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where [KeyName]={0}", KeyName.Replace("'", "''"))
+            Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where [KeyName]={0}", KeyName)
             ' Not byPass here means the key was absent, so Add finds no duplicate in sequential
             ' use.
             If Not (byPass) Then
@@ -56,7 +56,7 @@ Public Class Phase
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
             Return MyBase.DataTable.Rows.Count > 0
         Else
-            Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where [DisplayName]={0}", DisplayName.Replace("'", "''"))
+            Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where [DisplayName]={0}", DisplayName)
             If Not (byPass) Then
                 _cache.Add(key, Me)
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
@@ -76,7 +76,7 @@ Public Class Phase
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
             Return MyBase.DataTable.Rows.Count > 0
         Else
-            Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where PhaseId={0} AND UPPER([DisplayName])=UPPER({1}) AND Rate={2} AND Cost={3}", id, DisplayName.Replace("'", "''"), rate, cost)
+            Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where PhaseId={0} AND UPPER([DisplayName])=UPPER({1}) AND Rate={2} AND Cost={3}", id, DisplayName, rate, cost)
             If Not (byPass) Then
                 _cache.Add(key, Me)
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry

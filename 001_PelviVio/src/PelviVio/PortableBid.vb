@@ -217,7 +217,7 @@ Namespace PelviVio
 
 			'Check if SubCategory exist
 			Dim tblSubCategory As New SubCategory
-			Dim bCategoryExist As Boolean = tblSubCategory.LoadByName(Name)
+			Dim bCategoryExist As Boolean = tblSubCategory.LoadByName(Name, True)
 
 			If Name.Length > 0 AndAlso tblSubCategory.RowCount = 0 Then
 				Dim _subcategory As New SubCategory
@@ -245,15 +245,16 @@ Namespace PelviVio
 		''' </summary>
 		Private Function CreateSystemName(ByVal Code As String, ByVal Name As String, ByVal Description As String) As SystemName
 			Dim tblSystemName As New SystemName
-			tblSystemName.LoadByCode(Code)
+			tblSystemName.LoadByCode(Code, True)
 			If Code.Trim.Length > 0 AndAlso tblSystemName.RowCount = 0 Then
 				Dim newSystemName As New SystemName
+				Dim lastSystemName As New SystemName
 				With newSystemName
 					.AddNew()
 					.Code = Code
 					.SystemName = Name
 					.Description = Description
-					.Rank = .GetLastRank + 1
+					.Rank = If(lastSystemName.GetLastRank(True), lastSystemName.Rank, 0) + 1
 					.Save()
 					Return newSystemName
 				End With
@@ -270,14 +271,14 @@ Namespace PelviVio
 				_phase.GetNextAvailable()
 				If _phase.RowCount = 1 Then
 					Dim tblPhase As New Phase
-					With tblPhase
+					With _phase
 						.DisplayName = DisplayName
 						.Cost = Cost
 						.Rate = Rate
-						.Rank = .GetLastRank + 1
+						.Rank = If(tblPhase.GetLastRank(), tblPhase.Rank, 0) + 1
 						.IsActive = True
-						Me.Phase.Save()
-						Return tblPhase
+						.Save()
+						Return _phase
 					End With
 				Else
 					Return Nothing
@@ -432,10 +433,11 @@ Namespace PelviVio
 			Dim sJobName As String = String.Empty
 			Dim tblCompany As New Company
 			If tblBid.IsColumnNull("Location") Then
+				tblCompany.LoadDefault()
 				tblBid.Location = tblCompany.Location
 			Else
 				tblCompany.LoadCompanyLocationByName(tblBid.s_Location)
-				If tblCompany.RowCount = 0 Then
+				If tblCompany.RowCount > 0 Then
 					tblBid.Location = tblCompany.LocationCode
 				End If
 			End If
@@ -551,7 +553,7 @@ Namespace PelviVio
 				Do While Not Me.Supplier.EOF
 					Dim tblSupplier As New Supplier
 					' Suppliers are matched by name; existing suppliers are never updated.
-					tblSupplier.LoadSupplierByName(Me.Supplier.s_Name)
+					tblSupplier.LoadSupplierByName(Me.Supplier.s_Name, True)
 					If tblSupplier.RowCount = 0 Then
 						Dim newSupplier As New Supplier
 						newSupplier.AddNew()
@@ -612,7 +614,7 @@ Namespace PelviVio
 					Dim tblVerifyProduct As New Product
 					' Products are matched by model. An existing product is left as it is, and no
 					' category, subcategory or supplier is created for it.
-					tblVerifyProduct.LoadByModel(Me.Product.s_Model)
+					tblVerifyProduct.LoadByModel(Me.Product.s_Model, True)
 					If tblVerifyProduct.RowCount = 0 Then
 						Dim _product As New Product
 						_product.AddNew()
@@ -657,6 +659,7 @@ Namespace PelviVio
 						' Runs after the UseAssetTracking default, so a null flag clears every
 						' asset column.
 						SyncProductAssetData(_product)
+						_product.Rewind()
 
 						_product.Created = System.DateTime.Now
 						_product.Updated = System.DateTime.Now
@@ -666,7 +669,7 @@ Namespace PelviVio
 						' missing.
 						If _product.s_Supplier.ToString <> "" Then
 							Dim tblSupplier As New Supplier
-							tblSupplier.LoadSupplierByName(_product.s_Supplier)
+							tblSupplier.LoadSupplierByName(_product.s_Supplier, True)
 
 							If tblSupplier.RowCount = 0 Then
 								tblSupplier.AddNew()
@@ -833,7 +836,7 @@ Namespace PelviVio
 					' data.
 					If _system Is Nothing Then
 						Dim tblSystem As New SystemName
-						tblSystem.LoadByCode(Me.SystemName.s_Code)
+						tblSystem.LoadByCode(Me.SystemName.s_Code, True)
 						If tblSystem.RowCount = 1 Then
 							tblSystem.SystemName = Me.SystemName.s_SystemName
 							tblSystem.Save()
@@ -867,7 +870,7 @@ Namespace PelviVio
 
 				Do While Not Me.Phase.EOF
 					Dim tblPhase As New Phase
-					tblPhase.LoadByDisplayName(Me.Phase.s_DisplayName)
+					tblPhase.LoadByDisplayName(Me.Phase.s_DisplayName, True)
 					' Phases are matched by display name; an existing name is never changed.
 					If tblPhase.RowCount = 0 Then
 						Dim _phaseFound As New Phase
@@ -960,6 +963,8 @@ Namespace PelviVio
 				If Not Me.Phase Is Nothing And Me.PhaseUserPermission Then
 					SaveCustomPhases(ErrorMessage)
 					If ErrorMessage <> String.Empty Then
+						oTranMgr.RollbackTransaction()
+						MyGeneration.dOOdads.TransactionMgr.ThreadTransactionMgrReset()
 						Return False
 					End If
 				End If
