@@ -28,14 +28,15 @@ Public Class ServiceTests
         standIn = fixture.StandIn
     End Sub
 
-    <Theory>
-    <InlineData("00155D4A1B2C")>
-    <InlineData("F8B156A0C3D9")>
-    Public Sub LicenceAskedOfTheServiceComesBackEmpty(hardwareId As String)
-        Dim answered = standIn.Answered
-        Dim pl = Utils.GetHostPatronLicenseByHWId(hardwareId)
-        Assert.Equal(answered + 1, standIn.Answered)
-        Assert.Equal(0, pl.RowCount)
+    ' The program's start asks for this machine's licence; a second hardware id is refused too.
+    <Fact>
+    Public Sub LicenceAskedOfTheServiceComesBackEmpty()
+        For Each hardwareId In {Utils.GetMacAddr(), "F8B156A0C3D9"}
+            Dim answered = standIn.Answered
+            Dim pl = Utils.GetHostPatronLicenseByHWId(hardwareId)
+            Assert.Equal(answered + 1, standIn.Answered)
+            Assert.Equal(0, pl.RowCount)
+        Next
     End Sub
 
     <Fact>

@@ -197,6 +197,13 @@ Public Class DataLayerTests
         Assert.False(New Client().LoadClientByName("Bay Clinic"))
     End Sub
 
+    ' Job 7: the database's own procedures are asked of SQL Server by name; the stand-in holds none.
+    <Fact>
+    Public Sub DatabaseProceduresGoToTheDatabaseByName()
+        Dim ex = Assert.Throws(Of NotSupportedException)(Function() New Users().MakeBackupDB("nightly.bak"))
+        Assert.Contains("proc_BackupDB", ex.Message)
+    End Sub
+
     <Fact>
     Public Sub LicenceRecordsLoadByHardwareId()
         Dim patron As New Patron
