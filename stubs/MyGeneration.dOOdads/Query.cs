@@ -13,26 +13,26 @@ namespace MyGeneration.dOOdads
 
         public WhereParameter(string column, IDataParameter parameter, Operand operand)
         {
-            Column = column;
-            Parameter = parameter;
-            Operator = operand;
+            _column = column;
+            _parameter = parameter;
+            _operand = operand;
         }
 
-        public string Column { get; }
-        public IDataParameter Parameter { get; }
-        public Operand Operator { get; }
+        private readonly string _column;
+        private readonly IDataParameter _parameter;
+        private readonly Operand _operand;
     }
 
     public class AggregateParameter
     {
         public AggregateParameter(string column, IDataParameter parameter)
         {
-            Column = column;
-            Parameter = parameter;
+            _column = column;
+            _parameter = parameter;
         }
 
-        public string Column { get; }
-        public IDataParameter Parameter { get; }
+        private readonly string _column;
+        private readonly IDataParameter _parameter;
     }
 
     public class EntityQuery

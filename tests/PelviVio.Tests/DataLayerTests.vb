@@ -81,6 +81,19 @@ Public Class DataLayerTests
         Assert.True(sup.LoadSupplierByName("Bolt", True))
         Assert.Equal(1, sup.RowCount)
         Assert.Equal("Bolt", sup.Name)
+
+        Dim token As New QBOToken
+        token.AddNew()
+        token.CompanyID = "9130347596"
+        token.Save()
+        Assert.True(New QBOToken().LoadByCompanyId("9130347596", True))
+        Dim grid As New GridManager
+        grid.AddNew()
+        grid.FormOwner = "O'Brien"
+        grid.GridName = "Bids"
+        grid.Save()
+        Assert.True(New GridManager().LoadByFormOwnerGridName("O'Brien", "Bids", True))
+        Assert.False(New GlobalSetting().LoadByParamName("RootPath", True))
     End Sub
 
     <Fact>

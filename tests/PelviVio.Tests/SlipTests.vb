@@ -5,11 +5,11 @@ Imports PelviVio.PelviVio
 ' test classes one after another.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Faults mended in PelviVio (issue 4), on the SQL Server stand-in: the cache entry dropped by
-' ClearUpdatedRecords (job 4), DuplicateBid leaving its source as it was (job 5), and in a portable
-' bid (job 6) new systems and custom phases ranked after the last one, a new product stored with
-' its supplier created once (lookups before a create bypass the caches), and the phase error
-' rolled back.
+' Faults mended in PelviVio (issue 4), on the SQL Server stand-in: the cache entries dropped by
+' Bid's and BidItems' ClearUpdatedRecords (job 4), DuplicateBid leaving its source as it was
+' (job 5), and in a portable bid (job 6) new systems and custom phases ranked after the last one,
+' a new product stored with its supplier created once (lookups before a create bypass the caches),
+' and the phase error rolled back.
 Public Class SlipTests
 
     Public Sub New()
@@ -143,7 +143,7 @@ Public Class SlipTests
     End Sub
 
     <Fact>
-    Public Sub ClearUpdatedRecordsDropsTheCachedBid()
+    Public Sub ClearUpdatedRecordsDropsTheCachedBidAndItem()
         Dim b As New Bid
         b.AddNew()
         b.BidName = "Gym"
@@ -156,6 +156,20 @@ Public Class SlipTests
         Dim fresh As New Bid
         fresh.LoadByBidId(b.BidId)
         Assert.Equal("Hall", fresh.BidName)
+
+        Dim item As New BidItems
+        item.AddNew()
+        item.BidId = b.BidId
+        item.ProductModel = "SPK-200"
+        item.Save()
+        Dim cachedItem As New BidItems
+        cachedItem.LoadByBidItemIdToAssetToken(item.BidItemId)
+        item.ProductModel = "AMP-40"
+        item.Save()
+        cachedItem.ClearUpdatedRecords()
+        Dim freshItem As New BidItems
+        freshItem.LoadByBidItemIdToAssetToken(item.BidItemId)
+        Assert.Equal("AMP-40", freshItem.ProductModel)
     End Sub
 
 End Class

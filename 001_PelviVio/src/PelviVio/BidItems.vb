@@ -79,9 +79,9 @@ Public Class BidItems
                     _cache.Keys.CopyTo(keys, 0)
 
                     For Each foo In keys
-                        Dim pos As Integer = foo.LastIndexOf("-") + 1
-                        Dim str As String = foo.Substring(pos)
-                        Dim sBidItemId As Integer = str
+                        Dim pos As Integer = foo.IndexOf("-")
+                        Dim str As String = foo.Substring(0, pos)
+                        Dim sBidItemId As Integer = Val(str)
 
                         If row("BidItemId") = sBidItemId Then
                             _cache.Remove(foo)

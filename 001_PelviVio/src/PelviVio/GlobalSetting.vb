@@ -46,9 +46,7 @@ Public Class GlobalSetting
 
         End SyncLock
 
-        ' A database load returns True even when no row matched. Only a cache hit reports whether
-        ' rows exist.
-        Return True
+        Return MyBase.DataTable.Rows.Count > 0
 
     End Function
 

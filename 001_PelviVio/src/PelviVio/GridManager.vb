@@ -27,7 +27,7 @@ Public Class GridManager
 			Return MyBase.DataTable.Rows.Count > 0
 			
 		End If
-		dim result as boolean = Me.LoadFromRawSql("Select * from GridManager where [FormOwner]={0} and [GridName]={1}", FormOwner.Replace("'", "''"), GridName.Replace("'", "''") )
+		dim result as boolean = Me.LoadFromRawSql("Select * from GridManager where [FormOwner]={0} and [GridName]={1}", FormOwner, GridName)
 		If byPass=False Then  
 			_cache.Add(key, Me)
 		ElseIf _cache.ContainsKey(key) Then
@@ -50,7 +50,7 @@ Public Class GridManager
 			Return MyBase.DataTable.Rows.Count > 0
 			
 		End If
-		dim result as boolean = Me.LoadFromRawSql("Select * from GridManager where [FormOwner]={0} and [GridName]={1} and [ColumnName]={2}", FormOwner.Replace("'", "''"), GridName.Replace("'", "''"), ColumnName.Replace("'", "''") )
+		dim result as boolean = Me.LoadFromRawSql("Select * from GridManager where [FormOwner]={0} and [GridName]={1} and [ColumnName]={2}", FormOwner, GridName, ColumnName)
 		If byPass=False and Not _cache.ContainsKey(key) Then  
 			_cache.Add(key, Me)
 		ElseIf _cache.ContainsKey(key) Then

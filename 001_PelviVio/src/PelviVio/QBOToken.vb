@@ -29,7 +29,7 @@ Public Class QBOToken
             MyBase.DataTable = _cache(_key).DataTable
             r = MyBase.DataTable.Rows.Count > 0
         Else
-            r = MyBase.LoadByPrimaryKey(CompanyId) 'Aqui se carga
+            r = MyBase.LoadFromRawSql("Select * from QBOToken where CompanyID = {0}", CompanyId) 'Aqui se carga
             If byPass = False Then
                 Me._cache.Add(_key, Me)
             Else
