@@ -164,6 +164,9 @@ Public Class DataLayerTests
         Dim copiedItems As New BidItems
         copiedItems.LoadByBidId(copy.BidId, True)
         Assert.Equal(2, copiedItems.RowCount)
+        Dim sourceItems As New BidItems
+        sourceItems.LoadByBidId(bid.BidId)
+        Assert.Equal(2, sourceItems.RowCount)
         Dim copiedNote As New BidRoomNote
         copiedNote.LoadByBidId(copy.BidId, True)
         Assert.Equal("Ceiling mounts", copiedNote.RoomSummary)

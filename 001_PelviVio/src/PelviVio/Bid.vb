@@ -194,7 +194,7 @@ Public Class Bid
         bidOld.Save()
 
         Dim bidItem As New BidItems()
-        bidItem.LoadByBidId(BidId, False)
+        bidItem.LoadByBidId(BidId, True)
 
         bidItem.Rewind()
 
