@@ -158,6 +158,10 @@ Public Class DataLayerTests
         Assert.NotEqual(bid.BidId, copy.BidId)
         Assert.Equal(other.ClientId, copy.ClientNum)
         Assert.Equal("Gym copy", copy.BidName)
+        Dim source As New Bid
+        source.LoadByPrimaryKey(bid.BidId)
+        Assert.Equal(campus.CampusId, source.CampusId)
+        Assert.Equal("", source.s_JoName)
         Dim copiedCampus As New Campus
         Assert.True(copiedCampus.LoadByPrimaryKey(copy.CampusId))
         Assert.Equal(other.ClientId, copiedCampus.ClientId)

@@ -6,10 +6,9 @@ Imports PelviVio.PelviVio
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Faults mended in PelviVio (issue 4), on the SQL Server stand-in: the cache entries dropped by
-' Bid's and BidItems' ClearUpdatedRecords (job 4), DuplicateBid leaving its source as it was
-' (job 5), and in a portable bid (job 6) new systems and custom phases ranked after the last one,
-' a new product stored with its supplier created once (lookups before a create bypass the caches),
-' and the phase error rolled back.
+' Bid's and BidItems' ClearUpdatedRecords (job 4), and in a portable bid (job 6) new systems and
+' custom phases ranked after the last one, a new product stored with its supplier created once
+' (lookups before a create bypass the caches), and the phase error rolled back.
 Public Class SlipTests
 
     Public Sub New()
@@ -119,27 +118,6 @@ Public Class SlipTests
         Assert.False(p.SavePortableBid(clientId, bidId, message))
         Assert.Equal("Error Loading Bid. Custom Phase information bypassed.", message)
         Assert.False(New Client().LoadClientByName("Harbor School"))
-    End Sub
-
-    <Fact>
-    Public Sub DuplicateBidLeavesTheSourceBidAsItWas()
-        Dim other As New Client
-        other.AddNew()
-        other.CoAddress = "1 Bay Road"
-        other.Save()
-        Dim campus As New Campus
-        campus.AddNew()
-        campus.Save()
-        Dim source As New Bid
-        source.AddNew()
-        source.BidNumber = 1
-        source.CampusId = campus.CampusId
-        source.Save()
-        Assert.True(New Bid().DuplicateBid(source.BidId, other.ClientId, "Copy", False, False, False, False, False, False, False))
-        Dim reloaded As New Bid
-        reloaded.LoadByPrimaryKey(source.BidId)
-        Assert.Equal(campus.CampusId, reloaded.CampusId)
-        Assert.Equal("", reloaded.s_JoAddr)
     End Sub
 
     <Fact>
