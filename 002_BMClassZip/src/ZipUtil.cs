@@ -22,7 +22,7 @@ namespace BMClassZip
             // Entry names are the file paths relative to the parent of inputFolderPath, so the
             // archive keeps the top folder's own name; for C:\a\b the parent C:\a is 4 chars, plus
             // 1 for the separator, so C:\a\b\x.dll becomes b\x.dll.
-            int TrimLength = (Directory.GetParent(inputFolderPath)).ToString().Length;
+            int TrimLength = (Directory.GetParent(inputFolderPath)).ToString().TrimEnd(Path.DirectorySeparatorChar).Length;
             // find number of chars to remove     // from orginal file path
             TrimLength += 1; //remove '\'
             FileStream ostream;

@@ -37,6 +37,17 @@ public class ZipUtilTests : IDisposable
         string zip = Path.Combine(root, "all.zip");
         ZipUtil.ZipFiles(Path.Combine(root, "app"), zip, 0);
         Assert.Equal(new[] { "app/app.config", "app/bin/lib.dll", "app/docs/readme.txt", "app/empty/", "app/run.EXE" }, Entries(zip));
+
+        // A folder directly under the root, whose parent path ends in a separator.
+        string top = Path.Combine(Path.GetPathRoot(root), Path.GetFileName(root));
+        Directory.CreateDirectory(top);
+        try
+        {
+            File.WriteAllText(Path.Combine(top, "lib.dll"), "dll");
+            ZipUtil.ZipFiles(top, zip, 0);
+            Assert.Equal(new[] { Path.GetFileName(top) + "/lib.dll" }, Entries(zip));
+        }
+        finally { Directory.Delete(top, true); }
     }
 
     [Fact]
