@@ -1,4 +1,4 @@
--- Stand-in for SQL Server: the tables of 001_PelviVio for the SQLite file that SqlServerStandIn keeps.
+-- Stand-in for SQL Server: the tables of PelviVio for the SQLite file that SqlServerStandIn keeps.
 -- Columns and types from each generated class's Parameters, the key from its LoadByPrimaryKey parameters.
 
 CREATE TABLE [Address] (
