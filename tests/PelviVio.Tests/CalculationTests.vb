@@ -1,6 +1,6 @@
 Imports PelviVio.PelviVio
 
-' PLAN.md jobs 8 (calculations), 9 (ZipMan) and 10 (UserComposite), through PelviVio's own classes;
+' Calculations, ZipMan and UserComposite, through PelviVio's own classes;
 ' no database is touched.
 Public Class CalculationTests
 

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports PelviVio.PelviVio
 
-' The data layer's jobs (PLAN.md 2-6, 11) on the SQL Server stand-in. App.config points dbConnection
+' The data layer's work on the SQL Server stand-in. App.config points dbConnection
 ' at PelviVio.Tests.db; each test deletes it first, so the stand-in opens an empty file with the schema.
 Public Class DataLayerTests
 
@@ -217,7 +217,7 @@ Public Class DataLayerTests
         Assert.False(New Client().LoadClientByName("Bay Clinic"))
     End Sub
 
-    ' Job 7: the database's own procedures are asked of SQL Server by name; the stand-in holds none.
+    ' The database's own procedures are asked of SQL Server by name; the stand-in holds none.
     <Fact>
     Public Sub DatabaseProceduresGoToTheDatabaseByName()
         Dim ex = Assert.Throws(Of NotSupportedException)(Function() New Users().MakeBackupDB("nightly.bak"))

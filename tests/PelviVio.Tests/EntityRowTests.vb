@@ -1,7 +1,7 @@
 Imports System.IO
 Imports PelviVio.PelviVio
 
-' PLAN.md job 1 (entity rows) and the licence read back from its XML (job 11), through
+' Entity rows and the licence read back from its XML, through
 ' PelviVio's own entity classes on the dOOdads replacement; no database is touched.
 Public Class EntityRowTests
 

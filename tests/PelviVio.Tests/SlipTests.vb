@@ -5,8 +5,8 @@ Imports PelviVio.PelviVio
 ' test classes one after another.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Faults mended in PelviVio (issue 4), on the SQL Server stand-in: the cache entries dropped by
-' Bid's and BidItems' ClearUpdatedRecords (job 4), and in a portable bid (job 6) new systems and
+' Faults mended in PelviVio, on the SQL Server stand-in: the cache entries dropped by
+' Bid's and BidItems' ClearUpdatedRecords, and in a portable bid new systems and
 ' custom phases ranked after the last one, a new product stored with its supplier created once
 ' (lookups before a create bypass the caches), and the phase error rolled back.
 Public Class SlipTests
