@@ -27,8 +27,7 @@ namespace BMClassZip
             TrimLength += 1; //remove '\'
             FileStream ostream;
             byte[] obuffer;
-            string outPath = outputPathAndFile;
-            ZipOutputStream oZipStream = new ZipOutputStream(File.Create(outPath)); // create zip stream
+            ZipOutputStream oZipStream = new ZipOutputStream(File.Create(outputPathAndFile)); // create zip stream
             // Level 9 is the slowest and smallest SharpZipLib deflate setting.
             oZipStream.SetLevel(9); // maximum compression
             ZipEntry oZipEntry;
@@ -111,7 +110,7 @@ namespace BMClassZip
                             streamWriter = File.Create(UnzipPath.TrimEnd(Path.DirectorySeparatorChar) + ("\\" + directoryName + "\\" + fileName).Replace(@"\\", @"\"));
 
                             int size = 20480;
-                            byte[] data = new byte[20480];
+                            byte[] data = new byte[size];
                             while (true)
                             {
                                 // ZipInputStream.Read returns only the current entry's bytes and 0
