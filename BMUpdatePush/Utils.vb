@@ -130,7 +130,7 @@ Public Class Utils
             dacl = dInfo.GetAccessControl.GetAccessRules(True, True, Type.GetType("System.Security.Principal.NTAccount"))
 
             For Each ace As FileSystemAccessRule In dacl
-                If ace.IdentityReference.Value.ToString.ToLower.Contains(Account) Then
+                If ace.IdentityReference.Value.ToLower.Contains(Account) Then
                     If ace.FileSystemRights.ToString.ToLower.Contains(FileSystemRights.FullControl.ToString.ToLower) Or
                         ace.FileSystemRights.ToString.ToLower.Contains(FileSystemRights.Modify.ToString.ToLower) Then
                         Return True
@@ -181,7 +181,7 @@ Public Class Utils
 
             ' Cycle through the accounts
             For Each ace As FileSystemAccessRule In dacl
-                If ace.IdentityReference.Value.ToString.ToLower.Contains(Account) Then
+                If ace.IdentityReference.Value.ToLower.Contains(Account) Then
                     If ace.FileSystemRights.ToString.ToLower.Contains(FileSystemRights.FullControl.ToString.ToLower) Or
                         ace.FileSystemRights.ToString.ToLower.Contains(FileSystemRights.Modify.ToString.ToLower) Then
                         Return True
