@@ -503,7 +503,6 @@ Public Class BidItems
                 strJobfilter = Bid.JOB_FILTER_SOLD
             End If
 
-            'Ticket 801
             Dim gs As GlobalSetting
             Dim isEnablePOThreeStep As Boolean
             ' Reads the three-step purchase-order setting. A missing IsThreeStepPO row leaves
@@ -546,7 +545,6 @@ Public Class BidItems
             If Not showClosed Then
                 clstatus = " AND ph.POStatusID <> 300 "
             End If
-            'End Ticket 801
 
             sqlString = String.Format("SELECT b.BidId as BidId_C, b.BidNumber as BidNumber_C, b.BidName as BidName_C, b.JobNameLong as JobNameLong_C, " + vbNewLine +
                                     "bi.BidItemId, bi.BidId, bi.RoomName, bi.ProductModel, bi.Quantity, bi.UnitType, bi.ProductUnitPrice, " + vbNewLine +
@@ -862,7 +860,7 @@ Public Class BidItems
         Dim strJoGroup, strLocation, strJobfilter, strClosedStatus As String
         strJoGroup = String.Empty
         strLocation = String.Empty
-        strClosedStatus = String.Empty ' Ticket 808
+        strClosedStatus = String.Empty
 
         If (JobFilter = Bid.JOB_FILTER_TYPE.JobApproved) Then
             strJobfilter = Bid.JOB_FILTER_APPROVED
@@ -890,14 +888,11 @@ Public Class BidItems
             strJobfilter += " AND bi.IsReceived = 0 "
         End If
 
-        'Start Ticket 808
-
         If Not ShowClosed Then
             ' Items with no live PO (POStatusID null) stay in the result; only items tied to a
             ' status-300 header are hidden.
             strClosedStatus = " AND (pohd.POStatusID <> 300 OR pohd.POStatusID IS NULL) "
         End If
-        'End Ticket 808
 
         Dim sqlString As String
         sqlString = String.Format("SELECT bi.BidItemId, bi.BidId, bi.ProductModel, bi.Quantity, bi.UnitType, bi.RoomName, bi.Phase, " + vbNewLine +
@@ -945,7 +940,7 @@ Public Class BidItems
                                   "WHERE ISNULL(poh.IsDeleted, 0) = 0 AND ISNULL(poh.POStatusID, -1) <> 99) AS pohd " + vbNewLine +
                                   "ON bi.BidItemId = pohd.BidItemId " + vbNewLine +
                                   "WHERE {0} {1}" + vbNewLine +
-                                  "ORDER BY b.JobNameLong, bi.RoomPrintPos, bi.SystemPrintPos, bi.Counter", strJobfilter, strClosedStatus) ' Ticket 808
+                                  "ORDER BY b.JobNameLong, bi.RoomPrintPos, bi.SystemPrintPos, bi.Counter", strJobfilter, strClosedStatus)
 
         ' pohd joins one row per live PO detail, so an item that sits on two POs comes back twice.
         ' Headers and details with status 99, and deleted ones, are ignored. ItemSupplier shows

@@ -638,11 +638,9 @@ Namespace PelviVio
 						If _product.IsColumnNull("IsExRate") Then
 							_product.IsExRate = False
 						End If
-						'Case 2188: Canadian Tax Product Screen. Date:30Jan2020
 						If _product.IsColumnNull("IsHide") Then
 							_product.IsHide = False
 						End If
-						'Case 2188 Ends
 						If _product.IsColumnNull("ChkUnitRecalc") Then
 							_product.ChkUnitRecalc = False
 						End If
@@ -758,7 +756,6 @@ Namespace PelviVio
 						tblBidItems.IsOrderApproved = False
 					End If
 
-					'JLS Request. Date: 14Dec2016
 					If Not tblBidItems.IsColumnNull("IsOrderNow") AndAlso ToBoolean(tblBidItems.IsOrderNow) Then
 						tblBidItems.IsOrderRequested = False
 						tblBidItems.IsOrderApproved = False
@@ -785,7 +782,6 @@ Namespace PelviVio
 						 ) Then
 						tblBidItems.JobLineStatus = "P2" 'JLS#2
 					End If
-					'JLS Request Ends
 
 					tblBidItems.Save()
 					If Not tblBidItems Is Nothing Then tblBidItems = Nothing
