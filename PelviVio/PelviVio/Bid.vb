@@ -82,7 +82,7 @@ Public Class Bid
                   ByVal ZeroProgram As Boolean, ByVal ZeroCable As Boolean, ByVal ZeroShipping As Boolean, _
                   ByVal AllowIsHide As Boolean) As Boolean
         Dim th As TransactionMgr = TransactionMgr.ThreadTransactionMgr
-        Dim bidOld As New Bid
+        Dim newBid As New Bid
         Dim oCampus As New Campus
         Dim dt As DataTable
         Dim bidMax As DataTable
@@ -93,32 +93,32 @@ Public Class Bid
         cli.LoadByPrimaryKey(ClientId)
 
 
-        bidOld.LoadByPrimaryKey(BidId)
-        bidOld.Duplicate()
+        newBid.LoadByPrimaryKey(BidId)
+        newBid.Duplicate()
 
-        bidOld.JoAddr = cli.s_CoAddress
-        bidOld.JoCity = cli.s_CoCity
-        bidOld.JoState = cli.s_CoState
-        bidOld.JoZip = cli.s_CoZip
-        bidOld.JoPhone = cli.s_CoPhone
-        bidOld.JoFax = cli.s_CoFax
-        bidOld.JoMobile = cli.s_CoMobile
-        bidOld.JoEmail = cli.s_CoEmail
-        bidOld.JoName = cli.s_CoName
+        newBid.JoAddr = cli.s_CoAddress
+        newBid.JoCity = cli.s_CoCity
+        newBid.JoState = cli.s_CoState
+        newBid.JoZip = cli.s_CoZip
+        newBid.JoPhone = cli.s_CoPhone
+        newBid.JoFax = cli.s_CoFax
+        newBid.JoMobile = cli.s_CoMobile
+        newBid.JoEmail = cli.s_CoEmail
+        newBid.JoName = cli.s_CoName
 
 
-        If bidOld.ClientNum <> ClientId Then
+        If newBid.ClientNum <> ClientId Then
             'copy the campus to the new Client
-            oCampus.CopyCampus(ClientId, bidOld.CampusId)
-            bidOld.CampusId = oCampus.CampusId
+            oCampus.CopyCampus(ClientId, newBid.CampusId)
+            newBid.CampusId = oCampus.CampusId
         End If
 
-        bidOld.BidName = BidName
-        If bidOld.ClientNum <> ClientId Then
-            bidOld.CampusId = oCampus.CampusId
+        newBid.BidName = BidName
+        If newBid.ClientNum <> ClientId Then
+            newBid.CampusId = oCampus.CampusId
         End If
 
-        bidOld.ClientNum = ClientId
+        newBid.ClientNum = ClientId
 
         Dim gs As New GlobalSetting
         gs.LoadAll()
@@ -128,34 +128,34 @@ Public Class Bid
             For Each rowtmp As DataRow In dt.Rows
                 Select Case rowtmp("ParamName")
                     Case "Admin"
-                        bidOld.Admin = CDec(rowtmp("ParamValue"))
+                        newBid.Admin = CDec(rowtmp("ParamValue"))
                     Case "TaxRate"
-                        bidOld.TaxRate = CDec(rowtmp("ParamValue"))
+                        newBid.TaxRate = CDec(rowtmp("ParamValue"))
                     Case "LaborTax"
-                        bidOld.LaborTax = CDec(rowtmp("ParamValue"))
+                        newBid.LaborTax = CDec(rowtmp("ParamValue"))
                     Case "IsLaborTax"
-                        bidOld.IsInstallTax = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsInstallTax = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
                     Case "GSTRate"
-                        bidOld.GSTRate = CDec(rowtmp("ParamValue"))
+                        newBid.GSTRate = CDec(rowtmp("ParamValue"))
                     Case "IsGST"
-                        bidOld.IsGST = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsGST = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
                     Case "PriceLevelRate"
-                        bidOld.PriceLevelRate = CDec(rowtmp("ParamValue"))
+                        newBid.PriceLevelRate = CDec(rowtmp("ParamValue"))
                     Case "IsPriceLevel"
-                        bidOld.IsPriceLevel = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsPriceLevel = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
                     Case "IsCostPriceLevel"
-                        bidOld.IsCostPriceLevel = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsCostPriceLevel = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
                 End Select
             Next
 
 
-            bidOld.IsMgmtTax = CBool(IIf(bidOld.IsInstallTax, bidOld.IsMgmtTax, False))
-            bidOld.IsProgTax = CBool(IIf(bidOld.IsInstallTax, bidOld.IsProgTax, False))
-            bidOld.LaborTax = CDec(IIf(bidOld.IsInstallTax, bidOld.LaborTax, 0.0))
+            newBid.IsMgmtTax = CBool(IIf(newBid.IsInstallTax, newBid.IsMgmtTax, False))
+            newBid.IsProgTax = CBool(IIf(newBid.IsInstallTax, newBid.IsProgTax, False))
+            newBid.LaborTax = CDec(IIf(newBid.IsInstallTax, newBid.LaborTax, 0.0))
 
-            bidOld.GSTRate = CDec(IIf(bidOld.IsGST, bidOld.GSTRate, 0.0))
-            bidOld.PriceLevelRate = CDec(IIf(bidOld.IsPriceLevel, bidOld.PriceLevelRate, 0.0))
-            bidOld.IsCostPriceLevel = CBool(IIf(bidOld.IsPriceLevel, bidOld.IsCostPriceLevel, False))
+            newBid.GSTRate = CDec(IIf(newBid.IsGST, newBid.GSTRate, 0.0))
+            newBid.PriceLevelRate = CDec(IIf(newBid.IsPriceLevel, newBid.PriceLevelRate, 0.0))
+            newBid.IsCostPriceLevel = CBool(IIf(newBid.IsPriceLevel, newBid.IsCostPriceLevel, False))
         End If
 
         Dim bidmaxnumber As New Bid()
@@ -163,35 +163,35 @@ Public Class Bid
         bidMax = bidmaxnumber.DataTable
 
         If bidMax.Rows.Count > 0 Then
-            bidOld.BidNumber = bidMax.Rows(0)("BidNumber") + 1
+            newBid.BidNumber = bidMax.Rows(0)("BidNumber") + 1
         Else
-            bidOld.BidNumber = 1
+            newBid.BidNumber = 1
         End If
 
-        bidOld.IsLockChanges = False
-        bidOld.SetColumnNull("JobNameLong")
-        bidOld.SetColumnNull("JobNoteId")
-        bidOld.JobNameLock = False
-        bidOld.SetColumnNull("JobFolder")
-        bidOld.SetColumnNull("JobFolderPrivate")
-        bidOld.SetColumnNull("CrmProjectId")
+        newBid.IsLockChanges = False
+        newBid.SetColumnNull("JobNameLong")
+        newBid.SetColumnNull("JobNoteId")
+        newBid.JobNameLock = False
+        newBid.SetColumnNull("JobFolder")
+        newBid.SetColumnNull("JobFolderPrivate")
+        newBid.SetColumnNull("CrmProjectId")
 
         If ResetBidStatuses Then
-            bidOld.IsDelivered = False
-            bidOld.IsSold = False
-            bidOld.IsAbandoned = False
-            bidOld.IsJobApproved = False
-            bidOld.IsLockChanges = False
-            bidOld.SetColumnNull("DeliveredDate")
-            bidOld.SetColumnNull("SoldDate")
-            bidOld.SetColumnNull("AbandonedDate")
-            bidOld.SetColumnNull("JobApprovedDate")
+            newBid.IsDelivered = False
+            newBid.IsSold = False
+            newBid.IsAbandoned = False
+            newBid.IsJobApproved = False
+            newBid.IsLockChanges = False
+            newBid.SetColumnNull("DeliveredDate")
+            newBid.SetColumnNull("SoldDate")
+            newBid.SetColumnNull("AbandonedDate")
+            newBid.SetColumnNull("JobApprovedDate")
         End If
 
-        bidOld.CreatedDate = Now()
-        bidOld.LastEditDate = bidOld.CreatedDate
+        newBid.CreatedDate = Now()
+        newBid.LastEditDate = newBid.CreatedDate
 
-        bidOld.Save()
+        newBid.Save()
 
         Dim bidItem As New BidItems()
         bidItem.LoadByBidId(BidId, True)
@@ -204,7 +204,7 @@ Public Class Bid
 
             With bidItem
                 .Duplicate()
-                .BidId = bidOld.BidId
+                .BidId = newBid.BidId
 
                 Dim imgToken As Guid = bidItem.AssetToken
                 If imgToken <> Guid.Empty AndAlso Not dictionaryImages.ContainsKey(imgToken) Then
@@ -226,7 +226,7 @@ Public Class Bid
                         Dim qty As Double = 1
                         Double.TryParse(.s_Quantity, qty)
 
-                        If bidOld.IsRental Then
+                        If newBid.IsRental Then
                             Dim rentTerm As Double = 1
                             Double.TryParse(.s_RentTerm, rentTerm)
                             .ItemRentDyRate = CDec(DBNulltoValue(oProduct.s_RentDyRate, "Decimal"))
@@ -255,8 +255,8 @@ Public Class Bid
                         End If
 
                         .UnitPriceBase = .UnitPrice
-                        If bidOld.IsPriceLevel AndAlso .IsPriceLevel Then
-                            .UnitPrice = .UnitPrice * bidOld.PriceLevelRate
+                        If newBid.IsPriceLevel AndAlso .IsPriceLevel Then
+                            .UnitPrice = .UnitPrice * newBid.PriceLevelRate
                         End If
 
                         .TotalPrice = CDec(CDec(.UnitPrice) * qty)
@@ -340,7 +340,7 @@ Public Class Bid
                             .SetColumnNull("ItemImage")
                         End If
 
-                        If bidOld.IsInstallTax Then
+                        If newBid.IsInstallTax Then
                             Dim booTmp As Boolean
                             Boolean.TryParse(oProduct.s_IsTaxLabor, booTmp)
                             .TaxableLabor = booTmp
@@ -540,7 +540,7 @@ Public Class Bid
             bidItem.MoveNext()
         End While
 
-        If CBool(DBNulltoValue(bidOld.s_IsSystemsAdd, "Bool")) Then
+        If CBool(DBNulltoValue(newBid.s_IsSystemsAdd, "Bool")) Then
             Dim bidSystem As New BidSystems()
             bidSystem.LoadByBidId(BidId)
             bidSystem.Rewind()
@@ -548,7 +548,7 @@ Public Class Bid
             While (Not bidSystem.EOF)
                 With bidSystem
                     .Duplicate()
-                    .BidId = bidOld.BidId
+                    .BidId = newBid.BidId
                     .Save()
                 End With
                 bidSystem.MoveNext()
@@ -564,7 +564,7 @@ Public Class Bid
             While (Not bidNote.EOF)
                 With bidNote
                     .Duplicate()
-                    .BidNumber = bidOld.BidId
+                    .BidNumber = newBid.BidId
 
                     .Save()
                 End With
@@ -575,14 +575,14 @@ Public Class Bid
 
         If UpdatePrice Then
             Try
-                CalculateBid(bidOld.BidId)
+                CalculateBid(newBid.BidId)
             Catch
             End Try
         End If
 
         th.CommitTransaction()
 
-        Return Me.LoadFromRawSql("Select * from Bid where BidId = {0}", bidOld.BidId)
+        Return Me.LoadFromRawSql("Select * from Bid where BidId = {0}", newBid.BidId)
     End Function
 
     Private Sub CalculateBid(ByVal targetBidId As Integer)
@@ -597,8 +597,8 @@ Public Class Bid
         Dim totHide As Decimal
         Dim subTotal As Decimal
         Dim laborTot As Decimal
-        Dim projMgmt As Decimal
-        Dim avgPhaseRate As Decimal
+        Dim laborTaxBase As Decimal
+        Dim itemLabor As Decimal
         Dim adjTaxable As Decimal
         Dim oBid As New Bid
         Dim oBidItem As New BidItems
@@ -618,9 +618,9 @@ Public Class Bid
             totLineFreight = 0
             laborTot = 0
             gstTemp = 0
-            projMgmt = 0
+            laborTaxBase = 0
             subTotal = 0
-            avgPhaseRate = 0
+            itemLabor = 0
             adjTaxable = 0
             Dim iQty As Integer = 0
 
@@ -648,22 +648,22 @@ Public Class Bid
                     End If
 
                     sumProgram += CDec(oBidItem.ItemProgram) * iQty
-                    avgPhaseRate = iQty * _
+                    itemLabor = iQty * _
                         (CDec(oBidItem.ItemPreWire) + CDec(oBidItem.ItemTrim) + CDec(oBidItem.ItemFinish) + _
                          CDec(oBidItem.ItemInstall))
 
-                    avgPhaseRate += iQty * _
+                    itemLabor += iQty * _
                                (CDec(oBidItem.ItemPhase4) + CDec(oBidItem.ItemPhase5) + CDec(oBidItem.ItemPhase6) + _
                                 CDec(oBidItem.ItemPhase7) + CDec(oBidItem.ItemPhase8) + _
                                   CDec(oBidItem.ItemPhase9) + CDec(oBidItem.ItemPhase10))
 
-                    laborTot += avgPhaseRate
+                    laborTot += itemLabor
 
                     totInstall += (CDec(oBidItem.ItemInstall) * iQty)
 
                     totLineFreight += CDec(oBidItem.ItemShipping) * iQty
 
-                    projMgmt += IIf(oBidItem.TaxableLabor, avgPhaseRate, 0)
+                    laborTaxBase += IIf(oBidItem.TaxableLabor, itemLabor, 0)
                 End If
 
                 oBidItem.MoveNext()
@@ -679,12 +679,12 @@ Public Class Bid
             gstTemp += IIf(oBid.IsDiscTax, oBid.TotDiscounted, 0)
             oBid.TotSalesTax = gstTemp * oBid.TaxRate
             projMgmtTemp = (((oBid.TotCable + laborTot + subTotal + oBid.TotDiscounted) * (oBid.BidDesign / 100)) + oBid.AdjDesign)
-            projMgmt += oBid.AdjInstall
-            projMgmt += IIf(oBid.IsProgTax, oBid.TotProgram, 0) + IIf(oBid.IsMgmtTax, projMgmtTemp, 0)
-            oBid.TotLaborTax = IIf(oBid.IsInstallTax, projMgmt * oBid.LaborTax, 0)
+            laborTaxBase += oBid.AdjInstall
+            laborTaxBase += IIf(oBid.IsProgTax, oBid.TotProgram, 0) + IIf(oBid.IsMgmtTax, projMgmtTemp, 0)
+            oBid.TotLaborTax = IIf(oBid.IsInstallTax, laborTaxBase * oBid.LaborTax, 0)
 
             If oBid.IsGST Then
-                oBid.TotGST = (gstTemp + projMgmt) * oBid.GSTRate
+                oBid.TotGST = (gstTemp + laborTaxBase) * oBid.GSTRate
                 oBid.TotGrand = subTotal + oBid.TotSalesTax + laborTot + oBid.TotGST
             Else
                 oBid.TotGST = 0

@@ -78,13 +78,13 @@ Public Class BidItems
                     Dim keys(_cache.Count - 1) As String
                     _cache.Keys.CopyTo(keys, 0)
 
-                    For Each foo In keys
-                        Dim pos As Integer = foo.IndexOf("-")
-                        Dim str As String = foo.Substring(0, pos)
+                    For Each key In keys
+                        Dim pos As Integer = key.IndexOf("-")
+                        Dim str As String = key.Substring(0, pos)
                         Dim sBidItemId As Integer = Val(str)
 
                         If row("BidItemId") = sBidItemId Then
-                            _cache.Remove(foo)
+                            _cache.Remove(key)
                         End If
                     Next
                 End SyncLock

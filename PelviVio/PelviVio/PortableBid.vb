@@ -527,8 +527,8 @@ Namespace PelviVio
 				Do While Not Me.BidRoomNote.EOF
 					Dim tblBidRoomNote As New BidRoomNote
 					tblBidRoomNote.AddNew()
-					For Each bridx As DataColumn In Me.BidRoomNote.DataTable.Columns
-						Dim colname = bridx.ColumnName
+					For Each cCol As DataColumn In Me.BidRoomNote.DataTable.Columns
+						Dim colname = cCol.ColumnName
 						If (colname <> "BidRmNoteID") And (colname <> "BidNumber") Then
 							Try
 								tblBidRoomNote.SetColumn(colname, Me.BidRoomNote.GetColumn(colname))
@@ -691,11 +691,11 @@ Namespace PelviVio
 				Do While Not Me.BidItems.EOF
 					Dim tblBidItems As New BidItems
 					tblBidItems.AddNew()
-					For Each bidx As DataColumn In Me.BidItems.DataTable.Columns
-						sColumnName = bidx.ColumnName
+					For Each cCol As DataColumn In Me.BidItems.DataTable.Columns
+						sColumnName = cCol.ColumnName
 						If (sColumnName <> "BidItemId") And (sColumnName <> "BidId") Then
 							Try
-								If bidx.ColumnName.ToLower = "UnitPrice".ToLower Then
+								If cCol.ColumnName.ToLower = "UnitPrice".ToLower Then
 									Dim numberValue As Decimal
 									numberValue = Me.BidItems.GetColumn(sColumnName)
 									Dim numString As String = numberValue.ToString
@@ -706,7 +706,7 @@ Namespace PelviVio
 										numberValue = trimString
 									End If
 									tblBidItems.SetColumn(sColumnName, numberValue)
-								ElseIf bidx.ColumnName.ToLower = "TotalPrice".ToLower Then
+								ElseIf cCol.ColumnName.ToLower = "TotalPrice".ToLower Then
 									Dim numberValue As Decimal
 									' TotalPrice is computed from the UnitPrice and Quantity
 									' already set on the new row. For example, 12.34 × 3 gives
@@ -720,7 +720,7 @@ Namespace PelviVio
 								End If
 							Catch ex As Exception
 							End Try
-							If bidx.ColumnName = "RoomName" Then
+							If cCol.ColumnName = "RoomName" Then
 								If CreateRoom(campusId, tblBidItems.RoomName) Then
 									bRoomCreated = True
 								End If
@@ -800,8 +800,8 @@ Namespace PelviVio
 				Do While Not Me.BidSystems.EOF
 					Dim tblBidSystems As New BidSystems
 					tblBidSystems.AddNew()
-					For Each bidx As DataColumn In Me.BidSystems.DataTable.Columns
-						sColumnName = bidx.ColumnName
+					For Each cCol As DataColumn In Me.BidSystems.DataTable.Columns
+						sColumnName = cCol.ColumnName
 						If (sColumnName <> "BidSystemID") And (sColumnName <> "BidId") Then
 							Try
 								tblBidSystems.SetColumn(sColumnName, Me.BidSystems.GetColumn(sColumnName))

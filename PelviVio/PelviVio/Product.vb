@@ -852,9 +852,9 @@ Namespace PelviVio
 
 					Dim ProductData As String = LoadProductBylinkedParent(Left(Product.Model, Indexleft))
 					Dim ModelNumber As Integer
-					Dim Lastpos = ProductData.LastIndexOf("}") - Indexleft
-					Dim longNumber = If(Int32.TryParse(ProductData.Substring(Indexleft, Lastpos), ModelNumber), True, False)
-					If (longNumber) Then
+					Dim numberLength = ProductData.LastIndexOf("}") - Indexleft
+					Dim hasNumber = If(Int32.TryParse(ProductData.Substring(Indexleft, numberLength), ModelNumber), True, False)
+					If (hasNumber) Then
 						ModelNumber += 1
 						If (ModelNumber > 99) Then
 							Return False
@@ -869,9 +869,9 @@ Namespace PelviVio
 					Indexleft = ProductData.LastIndexOf("{")
 					If Indexleft > 0 Then
 						Indexleft += 1
-						Dim LastPos = ProductData.LastIndexOf("}") - Indexleft
-						Dim longNumber = If(Int32.TryParse(ProductData.Substring(Indexleft, LastPos), ModelNumber), True, False)
-						If (longNumber) Then
+						Dim numberLength = ProductData.LastIndexOf("}") - Indexleft
+						Dim hasNumber = If(Int32.TryParse(ProductData.Substring(Indexleft, numberLength), ModelNumber), True, False)
+						If (hasNumber) Then
 							ModelNumber += 1
 							If (ModelNumber > 99) Then
 								Return False
