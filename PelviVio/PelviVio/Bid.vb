@@ -134,17 +134,17 @@ Public Class Bid
                     Case "LaborTax"
                         newBid.LaborTax = CDec(rowtmp("ParamValue"))
                     Case "IsLaborTax"
-                        newBid.IsInstallTax = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsInstallTax = rowtmp("ParamValue").ToString.ToUpper = "TRUE"
                     Case "GSTRate"
                         newBid.GSTRate = CDec(rowtmp("ParamValue"))
                     Case "IsGST"
-                        newBid.IsGST = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsGST = rowtmp("ParamValue").ToString.ToUpper = "TRUE"
                     Case "PriceLevelRate"
                         newBid.PriceLevelRate = CDec(rowtmp("ParamValue"))
                     Case "IsPriceLevel"
-                        newBid.IsPriceLevel = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsPriceLevel = rowtmp("ParamValue").ToString.ToUpper = "TRUE"
                     Case "IsCostPriceLevel"
-                        newBid.IsCostPriceLevel = CBool(IIf(rowtmp("ParamValue").ToString.ToUpper = "TRUE", True, False))
+                        newBid.IsCostPriceLevel = rowtmp("ParamValue").ToString.ToUpper = "TRUE"
                 End Select
             Next
 
@@ -236,13 +236,13 @@ Public Class Bid
 
                             Select Case .RentUnit.ToLower
                                 Case "dy"
-                                    .UnitPrice = CDec(CDec(.ItemRentDyRate) * rentTerm)
+                                    .UnitPrice = CDec(.ItemRentDyRate * rentTerm)
                                 Case "wk"
-                                    .UnitPrice = CDec(CDec(.ItemRentWkRate) * rentTerm)
+                                    .UnitPrice = CDec(.ItemRentWkRate * rentTerm)
                                 Case "mo"
-                                    .UnitPrice = CDec(CDec(.ItemRentMoRate) * rentTerm)
+                                    .UnitPrice = CDec(.ItemRentMoRate * rentTerm)
                                 Case "yr"
-                                    .UnitPrice = CDec(CDec(.ItemRentYrRate) * rentTerm)
+                                    .UnitPrice = CDec(.ItemRentYrRate * rentTerm)
                             End Select
                         Else
                             .RentTerm = 0
@@ -259,7 +259,7 @@ Public Class Bid
                             .UnitPrice = .UnitPrice * newBid.PriceLevelRate
                         End If
 
-                        .TotalPrice = CDec(CDec(.UnitPrice) * qty)
+                        .TotalPrice = CDec(.UnitPrice * qty)
                         .Description = oProduct.s_Description
                         .Features = oProduct.s_Features
                         .Phase = oProduct.s_Phase
@@ -478,16 +478,16 @@ Public Class Bid
                             oPhase.MoveNext()
                         End While
 
-                        .ItemPreWire = CDec(CDec(.ItemPreWireRt) * .ItemPreWireHr)
-                        .ItemTrim = CDec(CDec(.ItemTrimRt) * .ItemTrimHr)
-                        .ItemFinish = CDec(CDec(.ItemFinishRt) * .ItemFinishHr)
-                        .ItemPhase4 = CDec(CDec(.ItemPhase4Rt) * .ItemPhase4Hr)
-                        .ItemPhase5 = CDec(CDec(.ItemPhase5Rt) * .ItemPhase5Hr)
-                        .ItemPhase6 = CDec(CDec(.ItemPhase6Rt) * .ItemPhase6Hr)
-                        .ItemPhase7 = CDec(CDec(.ItemPhase7Rt) * .ItemPhase7Hr)
-                        .ItemPhase8 = CDec(CDec(.ItemPhase8Rt) * .ItemPhase8Hr)
-                        .ItemPhase9 = CDec(CDec(.ItemPhase9Rt) * .ItemPhase9Hr)
-                        .ItemPhase10 = CDec(CDec(.ItemPhase10Rt) * .ItemPhase10Hr)
+                        .ItemPreWire = CDec(.ItemPreWireRt * .ItemPreWireHr)
+                        .ItemTrim = CDec(.ItemTrimRt * .ItemTrimHr)
+                        .ItemFinish = CDec(.ItemFinishRt * .ItemFinishHr)
+                        .ItemPhase4 = CDec(.ItemPhase4Rt * .ItemPhase4Hr)
+                        .ItemPhase5 = CDec(.ItemPhase5Rt * .ItemPhase5Hr)
+                        .ItemPhase6 = CDec(.ItemPhase6Rt * .ItemPhase6Hr)
+                        .ItemPhase7 = CDec(.ItemPhase7Rt * .ItemPhase7Hr)
+                        .ItemPhase8 = CDec(.ItemPhase8Rt * .ItemPhase8Hr)
+                        .ItemPhase9 = CDec(.ItemPhase9Rt * .ItemPhase9Hr)
+                        .ItemPhase10 = CDec(.ItemPhase10Rt * .ItemPhase10Hr)
                     Else
                         .Description = "PRODUCT DELETED." & bidItem.Description
                     End If
@@ -631,37 +631,37 @@ Public Class Bid
                     iQty = Integer.Parse(CStr(oBidItem.Quantity))
 
                     'calc item
-                    sumCable += CDec(oBidItem.ItemCable) * iQty
+                    sumCable += oBidItem.ItemCable * iQty
 
                     If oBidItem.IsHide Then
-                        totHide += CDec(oBidItem.TotalPrice)
+                        totHide += oBidItem.TotalPrice
                     Else
-                        subTotal += CDec(oBidItem.TotalPrice)
+                        subTotal += oBidItem.TotalPrice
 
                         If oBidItem.IsTaxSellPrice Then
                             adjTaxable = oBidItem.TotalPrice
                         Else
-                            adjTaxable = CDec(oBidItem.ProductUnitPrice) * oBidItem.Quantity
+                            adjTaxable = oBidItem.ProductUnitPrice * oBidItem.Quantity
                         End If
 
                         gstTemp += IIf(oBidItem.Taxable, adjTaxable, 0)
                     End If
 
-                    sumProgram += CDec(oBidItem.ItemProgram) * iQty
+                    sumProgram += oBidItem.ItemProgram * iQty
                     itemLabor = iQty * _
-                        (CDec(oBidItem.ItemPreWire) + CDec(oBidItem.ItemTrim) + CDec(oBidItem.ItemFinish) + _
-                         CDec(oBidItem.ItemInstall))
+                        (oBidItem.ItemPreWire + oBidItem.ItemTrim + oBidItem.ItemFinish + _
+                         oBidItem.ItemInstall)
 
                     itemLabor += iQty * _
-                               (CDec(oBidItem.ItemPhase4) + CDec(oBidItem.ItemPhase5) + CDec(oBidItem.ItemPhase6) + _
-                                CDec(oBidItem.ItemPhase7) + CDec(oBidItem.ItemPhase8) + _
-                                  CDec(oBidItem.ItemPhase9) + CDec(oBidItem.ItemPhase10))
+                               (oBidItem.ItemPhase4 + oBidItem.ItemPhase5 + oBidItem.ItemPhase6 + _
+                                oBidItem.ItemPhase7 + oBidItem.ItemPhase8 + _
+                                  oBidItem.ItemPhase9 + oBidItem.ItemPhase10)
 
                     laborTot += itemLabor
 
-                    totInstall += (CDec(oBidItem.ItemInstall) * iQty)
+                    totInstall += (oBidItem.ItemInstall * iQty)
 
-                    totLineFreight += CDec(oBidItem.ItemShipping) * iQty
+                    totLineFreight += oBidItem.ItemShipping * iQty
 
                     laborTaxBase += IIf(oBidItem.TaxableLabor, itemLabor, 0)
                 End If

@@ -516,7 +516,7 @@ Public Class BidItems
             For Each dr As DataRow In dtgslist.Rows
 
                 If dr("ParamName") = "IsThreeStepPO" Then
-                    isEnablePOThreeStep = IIf(dr("ParamValue").ToString().ToUpper() = "TRUE", True, False)
+                    isEnablePOThreeStep = dr("ParamValue").ToString().ToUpper() = "TRUE"
 
                     Exit For
                 End If

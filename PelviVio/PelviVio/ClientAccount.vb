@@ -22,7 +22,7 @@ Public Class ClientAccount
         Set(value As Address)
             ' Saves the address first, then stores its AddressId on the account and saves the
             ' account.
-            CType(value, BusinessEntity).Save()
+            value.Save()
             MyBase.WorkAddressId = value.AddressId
             MyBase.Save()
         End Set
@@ -44,7 +44,7 @@ Public Class ClientAccount
             End If
         End Get
         Set(value As Address)
-            CType(value, BusinessEntity).Save()
+            value.Save()
             MyBase.BillingAddressId = value.AddressId
             MyBase.Save()
         End Set

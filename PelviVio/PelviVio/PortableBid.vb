@@ -410,8 +410,8 @@ Namespace PelviVio
 			tblNewBid.GetMaxBidNumberBid()
 			If tblNewBid.RowCount > 0 Then
 				' New bid number is the highest existing number plus one; for example, 41 gives
-				' 42. A non-numeric stored number throws and rolls back the import.
-				tblBid.BidNumber = Integer.Parse(tblNewBid.BidNumber) + 1
+				' 42.
+				tblBid.BidNumber = tblNewBid.BidNumber + 1
 			Else
 				tblBid.BidNumber = 1
 			End If
@@ -665,7 +665,7 @@ Namespace PelviVio
 
 						' A supplier named on a new product is created with only its name if
 						' missing.
-						If _product.s_Supplier.ToString <> "" Then
+						If _product.s_Supplier <> "" Then
 							Dim tblSupplier As New Supplier
 							tblSupplier.LoadSupplierByName(_product.s_Supplier, True)
 
@@ -756,7 +756,7 @@ Namespace PelviVio
 						tblBidItems.IsOrderApproved = False
 					End If
 
-					If Not tblBidItems.IsColumnNull("IsOrderNow") AndAlso ToBoolean(tblBidItems.IsOrderNow) Then
+					If Not tblBidItems.IsColumnNull("IsOrderNow") AndAlso tblBidItems.IsOrderNow Then
 						tblBidItems.IsOrderRequested = False
 						tblBidItems.IsOrderApproved = False
 					End If
@@ -769,16 +769,16 @@ Namespace PelviVio
 					' order-now and not ordered gives P2. P3 and P2 need the tested flag present
 					' and False, so a null IsReceived or IsOrdered keeps the status from the
 					' earlier steps.
-					If Not tblBidItems.IsColumnNull("IsReceived") AndAlso ToBoolean(tblBidItems.IsReceived) Then
+					If Not tblBidItems.IsColumnNull("IsReceived") AndAlso tblBidItems.IsReceived Then
 						tblBidItems.JobLineStatus = "R1" 'JLS#8
-					ElseIf (Not tblBidItems.IsColumnNull("IsOrdered") AndAlso ToBoolean(tblBidItems.IsOrdered)) And _
+					ElseIf (Not tblBidItems.IsColumnNull("IsOrdered") AndAlso tblBidItems.IsOrdered) And _
 					   ( _
-					   (Not tblBidItems.IsColumnNull("IsReceived") AndAlso Not ToBoolean(tblBidItems.IsReceived)) _
+					   (Not tblBidItems.IsColumnNull("IsReceived") AndAlso Not tblBidItems.IsReceived) _
 					   ) Then
 						tblBidItems.JobLineStatus = "P3" 'JLS#3
-					ElseIf (Not tblBidItems.IsColumnNull("IsOrderNow") AndAlso ToBoolean(tblBidItems.IsOrderNow)) And _
+					ElseIf (Not tblBidItems.IsColumnNull("IsOrderNow") AndAlso tblBidItems.IsOrderNow) And _
 						 ( _
-						 ((Not tblBidItems.IsColumnNull("IsOrdered") AndAlso Not ToBoolean(tblBidItems.IsOrdered))) _
+						 ((Not tblBidItems.IsColumnNull("IsOrdered") AndAlso Not tblBidItems.IsOrdered)) _
 						 ) Then
 						tblBidItems.JobLineStatus = "P2" 'JLS#2
 					End If
@@ -869,8 +869,7 @@ Namespace PelviVio
 					tblPhase.LoadByDisplayName(Me.Phase.s_DisplayName, True)
 					' Phases are matched by display name; an existing name is never changed.
 					If tblPhase.RowCount = 0 Then
-						Dim _phaseFound As New Phase
-						_phaseFound = CreatePhase(Me.Phase.s_DisplayName, ToDecimal(Me.Phase.s_Cost), ToDecimal(Me.Phase.s_Rate))
+						CreatePhase(Me.Phase.s_DisplayName, ToDecimal(Me.Phase.s_Cost), ToDecimal(Me.Phase.s_Rate))
 					End If
 					Me.Phase.MoveNext()
 				Loop

@@ -853,7 +853,7 @@ Namespace PelviVio
 					Dim ProductData As String = LoadProductBylinkedParent(Left(Product.Model, Indexleft))
 					Dim ModelNumber As Integer
 					Dim numberLength = ProductData.LastIndexOf("}") - Indexleft
-					Dim hasNumber = If(Int32.TryParse(ProductData.Substring(Indexleft, numberLength), ModelNumber), True, False)
+					Dim hasNumber = Int32.TryParse(ProductData.Substring(Indexleft, numberLength), ModelNumber)
 					If (hasNumber) Then
 						ModelNumber += 1
 						If (ModelNumber > 99) Then
@@ -870,7 +870,7 @@ Namespace PelviVio
 					If Indexleft > 0 Then
 						Indexleft += 1
 						Dim numberLength = ProductData.LastIndexOf("}") - Indexleft
-						Dim hasNumber = If(Int32.TryParse(ProductData.Substring(Indexleft, numberLength), ModelNumber), True, False)
+						Dim hasNumber = Int32.TryParse(ProductData.Substring(Indexleft, numberLength), ModelNumber)
 						If (hasNumber) Then
 							ModelNumber += 1
 							If (ModelNumber > 99) Then

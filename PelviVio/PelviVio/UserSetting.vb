@@ -224,7 +224,7 @@ Public Class UserSetting
     ''' </summary>
     Private Function CalcExpiration() As Integer
         'ie: _time in minutes; now = 11:34 pm: (((23*60) + 34) / _time) = Rounded Integer
-        Return (CInt(((CInt(Now.Hour * 60) + CInt(Now.Minute))) / _time))
+        Return CInt((Now.Hour * 60 + Now.Minute) / _time)
     End Function
 
     Public Sub RemoveByTime()
