@@ -14,18 +14,21 @@ Public Class BidRoomNote
 	Private _time As Integer = 10
 	''' <summary>
 	''' Shared by every instance and thread. The key is the query values plus a time bucket, and it
-	''' stores the loading instance itself.
+	''' stores a separate instance holding a copy of the loaded rows.
 	''' </summary>
 	Private Shared _cache As Dictionary(Of String, BidRoomNote) = New Dictionary(Of String, BidRoomNote)
 
 	Public Shared Sub ClearCache()
-		_cache = New Dictionary(Of String, BidRoomNote)
+		SyncLock _cache
+			_cache.Clear()
+		End SyncLock
 	End Sub
 	
 	Public Function LoadByBidId(ByVal BidId As Integer, Optional byPass As Boolean = False) As Boolean
 		' For example, BidId 42 at 14:35 gives 875 / 10 = 87.5, which CInt rounds to 88, so the
-		' key is "42-88".
-		Dim key As String = BidId.ToString() + "-" + CalcExpiration.ToString()
+		' key is "bid:42-88".
+		Dim key As String = "bid:" + BidId.ToString() + "-" + CalcExpiration.ToString()
+		SyncLock _cache
 		If _cache.Count > 0 Then
 			RemoveByTime()
 		End If
@@ -33,12 +36,12 @@ Public Class BidRoomNote
 		' byPass forces a database read and removes any cached entry under this key instead of
 		' adding one.
 		If _cache.ContainsKey(key) AndAlso byPass = false Then
-			MyBase.DataTable = _cache(key).DataTable()
+			MyBase.DataTable = CType(_cache(key).DataTable(), System.Data.DataTable).Copy()
 			Return MyBase.DataTable.Rows.Count > 0
 		Else
 			Dim loaded As Boolean = Me.LoadFromRawSql("Select * from BidRoomNote where [BidNumber]={0}", BidId)
 			If byPass = false Then
-				_cache.Add(key, Me)
+				_cache.Add(key, CacheCopy(Me))
 			Else
 				If _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -46,21 +49,23 @@ Public Class BidRoomNote
 			End If
 			Return loaded
 		End If
+		End SyncLock
 	End Function	
 	
 	Public Function LoadByRoom(ByVal RoomName As String, Optional byPass As Boolean = False) As Boolean
-		Dim key As String = RoomName + "-" + CalcExpiration.ToString()
+		Dim key As String = "room:" + RoomName + "-" + CalcExpiration.ToString()
+		SyncLock _cache
 		If _cache.Count > 0 Then
 			RemoveByTime()
 		End If
 				
 		If _cache.ContainsKey(key) AndAlso byPass = false Then
-			MyBase.DataTable = _cache(key).DataTable()
+			MyBase.DataTable = CType(_cache(key).DataTable(), System.Data.DataTable).Copy()
 			Return MyBase.DataTable.Rows.Count > 0
 		Else
 			Dim loaded As Boolean = Me.LoadFromRawSql("Select * from BidRoomNote where [RoomName]={0}", RoomName)
 			If byPass = false Then
-				_cache.Add(key, Me)
+				_cache.Add(key, CacheCopy(Me))
 			Else
 				If _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -68,21 +73,23 @@ Public Class BidRoomNote
 			End If
 			Return loaded
 		End If
+		End SyncLock
 	End Function		
 
 	Public Function LoadByBidIdRoom(ByVal BidId As Integer, ByVal RoomName As String, Optional byPass As Boolean = False) As Boolean
-		Dim key As String = BidId.ToString() + RoomName + "-" + CalcExpiration.ToString()
+		Dim key As String = "bidroom:" + BidId.ToString() + ":" + RoomName + "-" + CalcExpiration.ToString()
+		SyncLock _cache
 		If _cache.Count > 0 Then
 			RemoveByTime()
 		End If
 				
 		If _cache.ContainsKey(key) AndAlso byPass = false Then
-			MyBase.DataTable = _cache(key).DataTable()
+			MyBase.DataTable = CType(_cache(key).DataTable(), System.Data.DataTable).Copy()
 			Return MyBase.DataTable.Rows.Count > 0
 		Else
 			Dim loaded As Boolean = Me.LoadFromRawSql("Select * from BidRoomNote where [BidNumber]={0} and [RoomName]={1}", BidId, RoomName)
 			If byPass = false Then
-				_cache.Add(key, Me)
+				_cache.Add(key, CacheCopy(Me))
 			Else
 				If _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -90,6 +97,7 @@ Public Class BidRoomNote
 			End If
 			Return loaded
 		End If
+		End SyncLock
 	End Function
 	
 	Public Function DeleteByBidId(ByVal BidId As Integer) As Boolean
@@ -120,9 +128,9 @@ Public Class BidRoomNote
 			
 			For Each key as string In datetimekeys
 				' With the current bucket at 88, a key ending in 86 gives 2 and is removed, and
-				' one ending in 87 gives 1 and is kept.
+				' one ending in 87 gives 1 and is kept. After midnight, at 0, one ending in 143 gives -143 and is removed.
 				Dim test As Integer = Integer.Parse(CalcExpiration - (key.Substring(key.LastIndexOf("-") + 1)))
-				If test > 1 Then
+				If Math.Abs(test) > 1 Then
 					_cache.Remove(key)
 				End If
 			Next			
