@@ -19,8 +19,10 @@ Namespace PelviVio
 		End Sub
 
         Public Shared Sub ClearCache()
-            ' A new dictionary replaces the old one instead of clearing it in place.
-            _cache = New Dictionary(Of String, Client)
+            ' The dictionary is cleared in place under its lock, so loads running now keep locking the same object.
+            SyncLock _cache
+                _cache.Clear()
+            End SyncLock
         End Sub
 
         Public Function LoadClientByName(ByVal Name As String) As Boolean
@@ -73,14 +75,15 @@ Namespace PelviVio
 			End If
 
 			' byPass forces a database load even when a cached entry exists.
+			SyncLock _cache
 			If _cache.ContainsKey(tStr) AndAlso Not byPass Then
-				MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable)
+				MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable).Copy()
 				Return MyBase.DataTable.Rows.Count > 0
 			Else
 				Dim tBool As Boolean = MyBase.LoadAll()
 				If Not byPass Then
-					' The instance itself is cached, and later hits read its DataTable.
-					_cache.Add(tStr, Me)
+					' A copy of the rows is cached, and later hits read a copy of it.
+					_cache.Add(tStr, CacheCopy(Me))
 				Else
 					' A bypassed load drops the cached entry, so the next normal call reloads from
 					' the database.
@@ -90,6 +93,7 @@ Namespace PelviVio
 				End If
 				Return tBool
 			End If
+			End SyncLock
 		End Function
 
 		Private Function CalcExpiration() As Integer
@@ -103,8 +107,8 @@ Namespace PelviVio
 				_cache.Keys.CopyTo(keys, 0)
 				For Each key As String In keys
 					' The bucket is read from after the last "-". An entry is removed when the
-					' current bucket is more than one greater than it.
-					If Integer.Parse(CStr(CalcExpiration() - CDbl(key.Substring(key.LastIndexOf("-") + 1)))) > 1 Then
+					' current bucket is more than one greater than it, or smaller than it after midnight.
+					If Math.Abs(Integer.Parse(CStr(CalcExpiration() - CDbl(key.Substring(key.LastIndexOf("-") + 1))))) > 1 Then
 						_cache.Remove(key)
 					End If
 				Next
