@@ -13,6 +13,7 @@ Public Class ClientSite
     Public Overloads Function LoadClientSiteByPrimaryKey(ByVal ClientSiteId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
         Dim r As Boolean
         Dim _key As String = ClientSiteId.ToString & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then Me.RemoveByTime()
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
             ' A copy, so edits to these rows do not change the cached table that later callers
@@ -22,20 +23,22 @@ Public Class ClientSite
         Else
             r = MyBase.LoadFromRawSql("Select * from ClientSite where ClientSiteId = {0}", ClientSiteId)
             If byPass = False Then
-                ' The loading entity itself is cached. Later hits copy its table, so edits made on
-                ' this instance afterwards do show up in them.
-                Me._cache.Add(_key, Me)
+                ' A separate entity holding a copy of the loaded table is cached, so later loads or
+                ' edits made on this instance do not show up in it.
+                Me._cache.Add(_key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(_key) Then _cache.Remove(_key)
             End If
         End If
         Return r
+        End SyncLock
     End Function
 
     Public Overloads Function LoadClientSiteByClient(ByVal ClientId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
         Dim r As Boolean
         ' The prefix keeps client keys apart from site id keys such as "12-88".
         Dim _key As String = "__ByClient__" & ClientId.ToString & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then Me.RemoveByTime()
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
             MyBase.DataTable = _cache(_key).DataTable.Copy
@@ -43,12 +46,13 @@ Public Class ClientSite
         Else
             r = MyBase.LoadFromRawSql("Select * from ClientSite where ClientId = {0}", ClientId)
             If byPass = False Then
-                Me._cache.Add(_key, Me)
+                Me._cache.Add(_key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(_key) Then _cache.Remove(_key)
             End If
         End If
         Return r
+        End SyncLock
     End Function
 
     Public Overloads Function LoadClientShipToByClient(ByVal ClientId As Integer, ByVal ShipToId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
@@ -56,6 +60,7 @@ Public Class ClientSite
         ' Two ids plus the bucket, e.g. "12-3-88". RemoveByTime reads only the part after the last
         ' "-".
         Dim _key As String = ClientId.ToString & "-" & ShipToId.ToString & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then Me.RemoveByTime()
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
             MyBase.DataTable = _cache(_key).DataTable.Copy
@@ -63,12 +68,13 @@ Public Class ClientSite
         Else
             r = MyBase.LoadFromRawSql("Select * from ClientSite where ClientId = {0} and ShipToID = {1}", ClientId, ShipToId)
             If byPass = False Then
-                Me._cache.Add(_key, Me)
+                Me._cache.Add(_key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(_key) Then _cache.Remove(_key)
             End If
         End If
         Return r
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -95,8 +101,8 @@ Public Class ClientSite
             Dim keys(Me._cache.Count - 1) As String
             Me._cache.Keys.CopyTo(keys, 0)
             For Each _key In keys
-                ' Removes entries two or more buckets older than the current one.
-                If (Integer.Parse(CalcExpiration() - CDbl(_key.Substring(_key.LastIndexOf("-") + 1))) > 1) Then Me._cache.Remove(_key)
+                ' Removes entries two or more buckets older than the current one, or from before midnight.
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(_key.Substring(_key.LastIndexOf("-") + 1)))) > 1) Then Me._cache.Remove(_key)
             Next
         End SyncLock
     End Sub
