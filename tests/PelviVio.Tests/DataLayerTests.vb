@@ -117,6 +117,16 @@ Public Class DataLayerTests
         Dim reloaded As New Supplier
         reloaded.LoadSupplierByName("Acme")
         Assert.Equal(2, reloaded.RowCount)
+
+        ' Lookups of one class by different columns keep apart, even with the same text.
+        Company.ClearCache()
+        Dim co As New Company
+        co.AddNew()
+        co.Location = "Main"
+        co.LocationCode = "M1"
+        co.Save()
+        Assert.True(New Company().LoadCompanyLocationByName("Main"))
+        Assert.False(New Company().LoadByLocationCode("Main"))
     End Sub
 
     <Fact>
