@@ -16,20 +16,21 @@ Public Class DisplayLayout
     Public Function GetDisplayLayoutByUserIdObjid(ByVal UserId As Integer, ByVal ObjId As Integer, ByVal GridName As String, Optional ByVal byPass As Boolean = False) As Boolean
         ' The key joins user, object, grid name and time bucket, so a cached layout is reused only
         ' within the same bucket.
-        Dim tStr As String = UserId.ToString & ObjId.ToString & GridName & "-" & CalcExpiration().ToString
+        Dim tStr As String = UserId.ToString & "-" & ObjId.ToString & "-" & GridName & "-" & CalcExpiration().ToString
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(tStr) AndAlso Not byPass Then
-            MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable)
+            MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable).Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim tBool As Boolean = MyBase.LoadFromRawSql("Select * from DisplayLayout where UserId={0} And ObjId = {1} And GridName = {2}", UserId, ObjId, GridName)
             If Not byPass Then
                 ' Only reached when the key is absent, so Add does not meet a duplicate key.
-                _cache.Add(tStr, Me)
+                _cache.Add(tStr, CacheCopy(Me))
             Else
                 ' A bypassed load removes any cached copy, so the next cached read reloads from
                 ' the database.
@@ -39,22 +40,24 @@ Public Class DisplayLayout
             End If
             Return tBool
         End If
+        End SyncLock
 
     End Function
     Public Function GetDisplayLayoutByUserId(UserId As Integer, Optional byPass As Boolean = False) As Boolean
         Dim tStr As String = UserId.ToString & "-" & CalcExpiration().ToString
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(tStr) AndAlso Not byPass Then
-            MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable)
+            MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable).Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim tBool As Boolean = MyBase.LoadFromRawSql("Select * from DisplayLayout where UserId={0}", UserId)
             If Not byPass Then
-                DisplayLayout._cache.Add(tStr, Me)
+                DisplayLayout._cache.Add(tStr, CacheCopy(Me))
             Else
                 If DisplayLayout._cache.ContainsKey(tStr) Then
                     DisplayLayout._cache.Remove(tStr)
@@ -62,6 +65,7 @@ Public Class DisplayLayout
             End If
             Return tBool
         End If
+        End SyncLock
     End Function
     Public Function DataTable()
         Return MyBase.DataTable
@@ -69,17 +73,18 @@ Public Class DisplayLayout
     Public Function LoadAll(Optional byPass As Boolean = False) As Boolean
         Dim tStr As String = "__Default__" & "-" & CalcExpiration().ToString
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(tStr) AndAlso Not byPass Then
-            MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable)
+            MyBase.DataTable = CType(_cache(tStr).DataTable, System.Data.DataTable).Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim tBool As Boolean = MyBase.LoadAll()
             If Not byPass Then
-                _cache.Add(tStr, Me)
+                _cache.Add(tStr, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(tStr) Then
                     _cache.Remove(tStr)
@@ -87,6 +92,7 @@ Public Class DisplayLayout
             End If
             Return tBool
         End If
+        End SyncLock
     End Function
     Private Function CalcExpiration() As Integer
         ' At 09:05, (540 + 5) / 10 = 54.5 is rounded to 54.
@@ -99,7 +105,7 @@ Public Class DisplayLayout
             _cache.Keys.CopyTo(keys, 0)
             For Each key As String In keys
                 ' LastIndexOf means a grid name containing "-" still yields the bucket number.
-                If Integer.Parse(CStr(CalcExpiration() - CDbl(key.Substring(key.LastIndexOf("-") + 1)))) > 1 Then
+                If Math.Abs(Integer.Parse(CStr(CalcExpiration() - CDbl(key.Substring(key.LastIndexOf("-") + 1))))) > 1 Then
                     _cache.Remove(key)
                 End If
             Next
