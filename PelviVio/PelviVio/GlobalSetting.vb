@@ -10,7 +10,9 @@ Public Class GlobalSetting
 
     Public Shared Sub ClearCache()
 
-        _cache = New Dictionary(Of String, GlobalSetting)
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
 
     End Sub
 
@@ -28,14 +30,14 @@ Public Class GlobalSetting
 
             ' byPass skips the cached copy, reloads, and removes any entry under this key.
             If _cache.ContainsKey(key) AndAlso Not byPass Then
-                MyBase.DataTable = CType(_cache(key).DataTable(), DataTable)
+                MyBase.DataTable = CType(_cache(key).DataTable(), DataTable).Copy()
                 Return MyBase.DataTable.Rows.Count > 0
 
             End If
 
             LoadFromRawSql("Select * from GlobalSetting where ParamName= {0} Order by SettingId", ParamName)
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
 
             Else
                 If _cache.ContainsKey(key) Then
@@ -85,10 +87,10 @@ Public Class GlobalSetting
 
             For Each index As String In tmp
 
-                ' At bucket 88, "-86" is removed and "-87" stays. The bucket is read after the
-                ' last "-".
+                ' At bucket 88, "-86" is removed and "-87" stays, and so is "-143" after midnight. The
+                ' bucket is read after the last "-".
                 If _
-                Integer.Parse(CStr(CalcExpiration() - CDbl(index.Substring(index.LastIndexOf("-") + 1)))) > 1 _
+                Math.Abs(Integer.Parse(CStr(CalcExpiration() - CDbl(index.Substring(index.LastIndexOf("-") + 1))))) > 1 _
                     Then
 
                     _cache.Remove(index)
