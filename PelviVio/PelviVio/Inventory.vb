@@ -21,45 +21,49 @@ Inherits _Inventory
     ''' </summary>
     Public Function LoadInventoryByLocationModel(ByVal Location As String, ByVal Model As String, Optional ByVal byPass As Boolean = False) As Boolean
         Dim key = Location & "-" & Model & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from Inventory where Location= {0} and Model= {1}", Location, Model)
             If Not byPass Then
-                ' The cached value is this instance itself. This line is reached only when the key
-                ' is absent, so Add never sees a duplicate here.
-                _cache.Add(key, Me)
+                ' The cached value holds a copy of this instance's rows. This line is reached only
+                ' when the key is absent, so Add never sees a duplicate here.
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
 
     Public Function LoadInventoryByModel(ByVal Model As String, Optional ByVal byPass As Boolean = False) As Boolean
         Dim key = Model & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from Inventory where Model= {0}", Model)
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
 
@@ -91,8 +95,8 @@ Inherits _Inventory
             For Each key As String In keys
                 ' LastIndexOf takes the text after the final dash, so dashes inside Location or
                 ' Model do not break parsing. An entry from bucket 88 is removed once the bucket
-                ' reaches 90.
-                If Integer.Parse(CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1)) > 1 Then
+                ' reaches 90, or drops below it after midnight.
+                If Math.Abs(Integer.Parse(CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1))) > 1 Then
                     _cache.Remove(key)
                 End If
             Next
