@@ -49,7 +49,7 @@ Inherits _JobLedger
         If Not StartDate = Nothing And Not EndDate = Nothing Then
             ' Together with the "<" bound, this makes the whole end day inclusive.
             EndDate = EndDate.AddDays(1)
-            sql &= String.Format(" And ((a.Created >= '{0}') And (a.Created < '{1}'))", StartDate, EndDate)
+            sql &= String.Format(System.Globalization.CultureInfo.InvariantCulture, " And ((a.Created >= '{0:yyyy-MM-dd'T'HH:mm:ss.fff}') And (a.Created < '{1:yyyy-MM-dd'T'HH:mm:ss.fff}'))", StartDate, EndDate)
         End If
         Return Me.LoadFromRawSql(sql)
     End Function
