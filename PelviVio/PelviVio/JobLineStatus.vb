@@ -26,19 +26,21 @@ Inherits _JobLineStatus
             RemoveByTime()
         End If
 
+        SyncLock _cache
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = CType(_cache(key).DataTable, System.Data.DataTable).Copy()
             ' On a cache hit, an empty cached table returns False.
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from JobLineStatus where JobLineStatus= {0}", Name)
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     Public Function LoadJobLineStatusByAction(Optional ByVal NoAction As Boolean = False, Optional ByVal byPass As Boolean = False) As Boolean
@@ -49,18 +51,20 @@ Inherits _JobLineStatus
             RemoveByTime()
         End If
 
+        SyncLock _cache
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = CType(_cache(key).DataTable, System.Data.DataTable).Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from JobLineStatus where NoAction={0}", NoAction)
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     Public Overloads Function LoadAll(Optional ByVal byPass As Boolean = False) As Boolean
@@ -70,18 +74,20 @@ Inherits _JobLineStatus
             RemoveByTime()
         End If
 
+        SyncLock _cache
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = CType(_cache(key).DataTable, System.Data.DataTable).Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = MyBase.LoadAll()
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -97,9 +103,9 @@ Inherits _JobLineStatus
 
             _cache.Keys.CopyTo(keys, 0)
             For Each key As String In keys
-                ' Removes entries more than one bucket older than now. Lookups only hit the
-                ' current bucket anyway.
-                If Integer.Parse(CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1)) > 1 Then
+                ' Removes entries more than one bucket away from now, including those from the
+                ' previous day. Lookups only hit the current bucket anyway.
+                If Math.Abs(Integer.Parse(CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1))) > 1 Then
                     _cache.Remove(key)
                 End If
             Next
