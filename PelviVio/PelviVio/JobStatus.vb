@@ -15,44 +15,48 @@ Inherits _JobStatus
     ''' </summary>
     Public Function LoadJobStatusByName(ByVal Name As String, Optional ByVal byPass As Boolean = False) As Boolean
         Dim key = Name & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             ' On a hit, an empty cached table returns False.
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from JobStatus where JobStatus= {0}", Name)
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     Public Function LoadJobStatusByAction(Optional ByVal NoAction As Boolean = False, Optional ByVal byPass As Boolean = False) As Boolean
         ' NoAction is part of the key, so True and False results are cached separately.
         Dim key = "_Action_" & NoAction.ToString & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from JobStatus where NoAction={0}", NoAction)
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
     End Function
     Public Function DataTable() As Object
         Return MyBase.DataTable
@@ -62,22 +66,24 @@ Inherits _JobStatus
     Public Overloads Function LoadAll(Optional ByVal byPass As Boolean = False) As Boolean
         ' A fixed key for the unfiltered table in the current bucket.
         Dim key = "__Default__" & "-" & CalcExpiration.ToString
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = _cache(key).DataTable
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = MyBase.LoadAll()
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then
                 _cache.Remove(key)
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -93,9 +99,9 @@ Inherits _JobStatus
 
             _cache.Keys.CopyTo(keys, 0)
             For Each key As String In keys
-                ' The bucket is parsed from after the last dash. Entries two or more buckets old
-                ' are dropped.
-                If Integer.Parse(CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1)) > 1 Then
+                ' The bucket is parsed from after the last dash. Entries two or more buckets old,
+                ' or from before midnight, are dropped.
+                If Math.Abs(Integer.Parse(CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1))) > 1 Then
                     _cache.Remove(key)
                 End If
             Next
