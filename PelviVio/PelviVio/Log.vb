@@ -19,7 +19,7 @@ Public Class Log
     Public Function LogPurge() As Boolean
         Dim spName As String = String.Format("[{0}proc_LogPurge]", Me.SchemaStoredProcedure)
         Dim success As Boolean
-        MyBase.LoadFromSql(spName, CType(Nothing, ListDictionary), CommandType.StoredProcedure)
+        success = MyBase.LoadFromSql(spName, CType(Nothing, ListDictionary), CommandType.StoredProcedure)
         Return success
     End Function
 
