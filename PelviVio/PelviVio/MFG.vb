@@ -13,30 +13,34 @@ Public Class MFG
 
 
 	Public Shared Sub ClearCache()
-		_cache = New Dictionary(Of String, MFG)
+		SyncLock _cache
+			_cache.Clear()
+		End SyncLock
 	End Sub
 
 	Public Function LoadMFGByName(ByVal MfgName As String, Optional byPass As Boolean = False) As Boolean
 
         Dim index As String = MfgName + "-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
 
 		If _cache.ContainsKey(index) AndAlso Not byPass Then
-			' On a cache hit, the cached instance's table is assigned here. The result is true
+			' On a cache hit, a copy of the cached instance's table is assigned here. The result is true
 			' only if that table has rows.
-			MyBase.DataTable = _cache(index).DataTable()
+			MyBase.DataTable = _cache(index).DataTable().Copy()
 			Return (MyBase.DataTable.Rows.Count > 0)
 		Else
 			Dim ret As Boolean = MyBase.LoadFromRawSql("Select * from MFG where [MfgName]={0}", MfgName)
             If Not byPass Then
-                _cache.Add(index, Me)
+                _cache.Add(index, CacheCopy(Me))
 			ElseIf _cache.ContainsKey(index) Then
 				_cache.Remove(index)
 			End If
 
             Return ret
         End If
+        End SyncLock
     End Function
 
 	''' <summary>
@@ -50,32 +54,34 @@ Public Class MFG
 			If n > 0 Then placeholders.Append(",")
 			placeholders.Append("{" & n.ToString() & "}")
 		Next
-		Dim sql As String = "Select * from MFG where MfgName in (" & placeholders.ToString() & ")"
+		Dim sql As String = "Select * from MFG where MfgName in (" & If(names.Count = 0, "NULL", placeholders.ToString()) & ")"
 		' Uses the raw text as the key, so the same names with different spacing are cached
 		' separately.
 		Dim index As String = "in" + MfgName + "-" + CalcExpiration.ToString()
 
+		SyncLock _cache
 		If _cache.Count > 0 Then RemoveByTime()
 
 		If _cache.ContainsKey(index) AndAlso Not byPass Then
-			MyBase.DataTable = _cache(index).DataTable()
+			MyBase.DataTable = _cache(index).DataTable().Copy()
 			Return (MyBase.DataTable.Rows.Count > 0)
 		Else
 			Dim ret As Boolean = MyBase.LoadFromRawSql(sql, names.ToArray())
 			If Not byPass Then
-				_cache.Add(index, Me)
+				_cache.Add(index, CacheCopy(Me))
 			ElseIf _cache.ContainsKey(index) Then
 				_cache.Remove(index)
 			End If
 
 			Return ret
 		End If
+		End SyncLock
 	End Function
 
 	''' <summary>
 	''' Splits on commas and whitespace outside quotes and skips an N or n prefix. 'A', N'B''C'
 	''' gives A and B'C. Throws ArgumentException when a name is unquoted or left open. Empty or
-	''' blank input returns no names, which leaves the IN list empty.
+	''' blank input returns no names, which matches no rows.
 	''' </summary>
 	Private Shared Function ParseNameList(ByVal list As String) As List(Of Object)
 		Dim names As New List(Of Object)
@@ -121,21 +127,23 @@ Public Class MFG
 	Public Function LoadAll(Optional byPass As Boolean = False) As Boolean
 		Dim index As String = "__Default__-" + CalcExpiration.ToString()
 
+		SyncLock _cache
 		If _cache.Count > 0 Then RemoveByTime()
 
 		If _cache.ContainsKey(index) AndAlso Not byPass Then
-			MyBase.DataTable = _cache(index).DataTable()
+			MyBase.DataTable = _cache(index).DataTable().Copy()
 			Return (MyBase.DataTable.Rows.Count > 0)
 		Else
 			Dim ret As Boolean = MyBase.LoadAll()
 			If Not byPass Then
-				_cache.Add(index, Me)
+				_cache.Add(index, CacheCopy(Me))
 			ElseIf _cache.ContainsKey(index) Then
 				_cache.Remove(index)
 			End If
 
 			Return ret
 		End If
+		End SyncLock
 	End Function
 
 	Private Function CalcExpiration() As Integer
@@ -151,7 +159,7 @@ Public Class MFG
 			_cache.Keys.CopyTo(index, 0)
 
 			For Each k As String In index
-				If Integer.Parse(CalcExpiration - CDbl(k.Substring(k.LastIndexOf("-") + 1))) > 1 Then
+				If Math.Abs(Integer.Parse(CalcExpiration - CDbl(k.Substring(k.LastIndexOf("-") + 1)))) > 1 Then
 					_cache.Remove(k)
 				End If
 			Next
