@@ -12,7 +12,9 @@ Public Class PaymentPlan
     Private Shared _cache As Dictionary(Of String, PaymentPlan) = New Dictionary(Of String, PaymentPlan)
 
     Public Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, PaymentPlan)
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Function DataTable()
@@ -25,20 +27,22 @@ Public Class PaymentPlan
         ' ten-minute bucket.
         Dim _key As String = PaymentPlanId.ToString & "-" & CalcExpiration.ToString
         If _cache.Count > 0 Then Me.RemoveByTime()
+        SyncLock _cache
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
-            MyBase.DataTable = _cache(_key).DataTable
+            MyBase.DataTable = CType(_cache(_key).DataTable, System.Data.DataTable).Copy()
             r = MyBase.DataTable.Rows.Count > 0
         Else
             r = MyBase.LoadByPrimaryKey(PaymentPlanId.ToString) 'Aqui se carga
             If byPass = False Then
-                ' The entity itself is cached, and later hits take its DataTable.
-                Me._cache.Add(_key, Me)
+                ' A copy of the entity's table is cached, and later hits take a copy of it.
+                Me._cache.Add(_key, CacheCopy(Me))
             Else
                 ' A bypassed load reads the database and drops this bucket's entry, so the next
                 ' normal call loads again.
                 If _cache.ContainsKey(_key) Then _cache.Remove(_key)
             End If
         End If
+        End SyncLock
         Return r
     End Function
 
@@ -47,17 +51,19 @@ Public Class PaymentPlan
         ' The prefix keeps bid keys apart from plan id keys with the same number.
         Dim _key As String = "__ByBid__" & BidId.ToString & "-" & CalcExpiration.ToString
         If _cache.Count > 0 Then Me.RemoveByTime()
+        SyncLock _cache
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
-            MyBase.DataTable = _cache(_key).DataTable
+            MyBase.DataTable = CType(_cache(_key).DataTable, System.Data.DataTable).Copy()
             r = MyBase.DataTable.Rows.Count > 0
         Else
             r = MyBase.LoadFromRawSql("Select * from PaymentPlan WHERE BidId = " & BidId.ToString) 'Aqui se carga
             If byPass = False Then
-                Me._cache.Add(_key, Me)
+                Me._cache.Add(_key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(_key) Then _cache.Remove(_key)
             End If
         End If
+        End SyncLock
         Return r
     End Function
 
@@ -69,17 +75,19 @@ Public Class PaymentPlan
         Dim r As Boolean
         Dim _key As String = "__Default__" & "-" & CalcExpiration.ToString
         If Me._cache.Count > 0 Then Me.RemoveByTime()
+        SyncLock Me._cache
         If Me._cache.ContainsKey(_key) AndAlso byPass = False Then
-            MyBase.DataTable = Me._cache(_key).DataTable
+            MyBase.DataTable = CType(Me._cache(_key).DataTable, System.Data.DataTable).Copy()
             r = MyBase.DataTable.Rows.Count > 0
         Else
             r = MyBase.LoadAll
             If byPass = False Then
-                Me._cache.Add(_key, Me)
+                Me._cache.Add(_key, CacheCopy(Me))
             Else
                 If Me._cache.ContainsKey(_key) Then Me._cache.Remove(_key)
             End If
         End If
+        End SyncLock
         Return r
     End Function
     Private Function CalcExpiration() As Integer
@@ -94,9 +102,9 @@ Public Class PaymentPlan
             Dim keys(Me._cache.Count - 1) As String
             Me._cache.Keys.CopyTo(keys, 0)
             For Each _key In keys
-                ' The bucket is the text after the last "-". An entry is removed once it is two or
-                ' more buckets old, though lookups stop matching it as soon as the bucket changes.
-                If (Integer.Parse(CalcExpiration() - CDbl(_key.Substring(_key.LastIndexOf("-") + 1))) > 1) Then Me._cache.Remove(_key)
+                ' The bucket is the text after the last "-". An entry is removed once its bucket is two
+                ' or more away from the current one, though lookups stop matching it as soon as the bucket changes.
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(_key.Substring(_key.LastIndexOf("-") + 1)))) > 1) Then Me._cache.Remove(_key)
             Next
         End SyncLock
     End Sub
