@@ -9,22 +9,25 @@ Public Class PrintPreferences
     End Function
 
     Public Overloads Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, PrintPreferences)()
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Overloads Function LoadPrintPreferencesByBidId(_id As Integer, Optional byPass As Boolean = False) As Boolean
 
         Dim key As String = (_id.ToString & "-") + CalcExpiration.ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * from PrintPreferences where [BidId]={0}", _id)
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -32,6 +35,7 @@ Public Class PrintPreferences
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
     Private Function CalcExpiration() As Integer
@@ -46,7 +50,7 @@ Public Class PrintPreferences
             _cache.Keys.CopyTo(ks, 0)
 
             For Each s As String In ks
-                If (Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1))) > 1) Then
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1)))) > 1) Then
                     _cache.Remove(s)
                 End If
             Next
