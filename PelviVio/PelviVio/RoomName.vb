@@ -12,7 +12,9 @@ Public Class RoomName
 	Private Shared _cache As New Dictionary(Of String, RoomName)
 
 	Public Shared Sub ClearCache()
-		_cache = New Dictionary(Of String, RoomName)
+		SyncLock _cache
+			_cache.Clear()
+		End SyncLock
 	End Sub
 
     Public Function LoadByRoomName(ByVal CampusId As Integer, ByVal RoomName As String) As Boolean
@@ -32,22 +34,24 @@ Public Class RoomName
 	Public Function LoadAllCampus(ByVal CampusId As Integer, Optional byPass As Boolean = False) As Boolean
 		Dim index As String = CampusId.ToString + "-" + CalcExpiration.ToString()
 
+		SyncLock _cache
 		If _cache.Count > 0 Then RemoveByTime()
 
 		If _cache.ContainsKey(index) AndAlso Not byPass Then
-			MyBase.DataTable = _cache(index).DataTable()
+			MyBase.DataTable = _cache(index).DataTable().Copy()
 			Return (MyBase.DataTable.Rows.Count > 0)
 		Else
 			Dim ret As Boolean = MyBase.LoadFromRawSql("Select * from RoomName where CampusId= {0}", CampusId)
 			If Not byPass Then
-				' The cache holds this instance itself, not a copy of its rows.
-				_cache.Add(index, Me)
+				' The cache holds a copy of this instance's rows, not the instance itself.
+				_cache.Add(index, CacheCopy(Me))
 			ElseIf _cache.ContainsKey(index) Then
 				_cache.Remove(index)
 			End If
 
 			Return ret
 		End If
+		End SyncLock
 	End Function
 
 	Public Sub RemoveByTime()
@@ -57,8 +61,8 @@ Public Class RoomName
 			_cache.Keys.CopyTo(index, 0)
 
 			For Each k As String In index
-				' Removes entries whose bucket is more than one behind the current one.
-				If Integer.Parse(CalcExpiration - CDbl(k.Substring(k.LastIndexOf("-") + 1))) > 1 Then
+				' Removes entries whose bucket is more than one behind the current one, or ahead of it after midnight.
+				If Math.Abs(Integer.Parse(CalcExpiration - CDbl(k.Substring(k.LastIndexOf("-") + 1)))) > 1 Then
 					_cache.Remove(k)
 				End If
 			Next
