@@ -6,22 +6,25 @@ Public Class Supplier
     Private _time As Integer = 10
     Private Shared _cache As Dictionary(Of String, Supplier) = New Dictionary(Of String, Supplier)()
     Public Overloads Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, Supplier)()
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Overloads Function LoadSupplierByName(Name As String, Optional byPass As Boolean = False) As Boolean
 
         Dim key As String = (Name & "-") + CalcExpiration.ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * from Supplier where [Name]={0}", Name)
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -29,6 +32,7 @@ Public Class Supplier
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
     Public Function LoadByNameMulti(Name As String, Optional byPass As Boolean = False) As Boolean
@@ -37,17 +41,18 @@ Public Class Supplier
         Dim sql As String = String.Format("Select * from Supplier where Name in ({0})", BuildInList(Name, values))
         Dim key As String = ("in" + Name) & "-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql(sql, values.ToArray())
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -55,6 +60,7 @@ Public Class Supplier
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
     Private Shared Function BuildInList(list As String, values As List(Of Object)) As String
@@ -101,20 +107,21 @@ Public Class Supplier
         Return String.Join(",", marks)
     End Function
     Public Overloads Function LoadSupplierByQBId(QBId As String, Optional byPass As Boolean = False) As Boolean
-        Dim key As String = (QBId & "-") + CalcExpiration.ToString()
+        Dim key As String = ("QB:" & QBId & "-") + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * from Supplier where [QBId]={0}", QBId)
 
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -123,24 +130,26 @@ Public Class Supplier
 
             Return result
         End If
+        End SyncLock
 
     End Function
     Public Function LoadSupplierByQBOId(QBOId As String, Optional byPass As Boolean = False) As Boolean
-        Dim key As String = (QBOId & "-") + CalcExpiration.ToString()
+        Dim key As String = ("QBO:" & QBOId & "-") + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
 
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * from Supplier where [QBOId]={0}", QBOId)
 
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -149,6 +158,7 @@ Public Class Supplier
 
             Return result
         End If
+        End SyncLock
 
     End Function
 
@@ -165,18 +175,19 @@ Public Class Supplier
     Public Overloads Function LoadAll(Optional byPass As Boolean = False) As Boolean
         Dim key As String = "__Default__-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadAll()
 
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -185,6 +196,7 @@ Public Class Supplier
 
             Return result
         End If
+        End SyncLock
 
     End Function
 
@@ -199,7 +211,7 @@ Public Class Supplier
             _cache.Keys.CopyTo(ks, 0)
 
             For Each s As String In ks
-                If (Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1))) > 1) Then
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1)))) > 1) Then
                     _cache.Remove(s)
                 End If
             Next

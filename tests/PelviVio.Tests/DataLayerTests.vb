@@ -118,6 +118,16 @@ Public Class DataLayerTests
         reloaded.LoadSupplierByName("Acme")
         Assert.Equal(2, reloaded.RowCount)
 
+        ' An entry keeps the rows it was loaded with: the loading instance's next load and a hit's
+        ' edits leave it alone.
+        reloaded.LoadSupplierByName("Nobody")
+        Dim edited As New Supplier
+        Assert.True(edited.LoadSupplierByName("Acme"))
+        edited.Name = "Zed"
+        Dim again As New Supplier
+        again.LoadSupplierByName("Acme")
+        Assert.Equal("Acme", again.Name)
+
         ' Lookups of one class by different columns keep apart, even with the same text.
         Company.ClearCache()
         Dim co As New Company
