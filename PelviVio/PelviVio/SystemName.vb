@@ -6,12 +6,15 @@ Public Class SystemName
     Private _time As Integer = 10
     Private Shared _cache As Dictionary(Of String, SystemName) = New Dictionary(Of String, SystemName)()
     Public Overloads Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, SystemName)()
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Overloads Function LoadByCode(Code As String, Optional byPass As Boolean = False) As Boolean
 
         Dim key As String = (Code & "-") + CalcExpiration.ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -21,7 +24,7 @@ Public Class SystemName
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * from [SystemName] where [Code]={0}", Code)
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -29,6 +32,7 @@ Public Class SystemName
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
     Public Function LoadByCodeMulti(Code As String, Optional byPass As Boolean = False) As Boolean
@@ -37,6 +41,7 @@ Public Class SystemName
         Dim sql As String = String.Format("Select * from [SystemName] where [Code] in ({0})", BuildInList(Code, values))
         Dim key As String = ("in" + Code) & "-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -47,7 +52,7 @@ Public Class SystemName
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql(sql, values.ToArray())
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -55,6 +60,7 @@ Public Class SystemName
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
     Private Shared Function BuildInList(list As String, values As List(Of Object)) As String
@@ -103,6 +109,7 @@ Public Class SystemName
     Public Function GetLastRank(Optional byPass As Boolean = False) As Boolean
         Dim key As String = "__LastRank__" + "-" + CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -112,7 +119,7 @@ Public Class SystemName
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * From [SystemName] Where [Rank] = (Select Max([Rank]) From [SystemName])")
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -120,6 +127,7 @@ Public Class SystemName
             End If
             Return result
         End If
+        End SyncLock
     End Function
     Public Function DataTable()
 
@@ -131,6 +139,7 @@ Public Class SystemName
     Public Overloads Function LoadAll(Optional byPass As Boolean = False) As Boolean
         Dim key As String = "__Default__-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -141,7 +150,7 @@ Public Class SystemName
             Dim result As Boolean = MyBase.LoadAll()
 
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -150,6 +159,7 @@ Public Class SystemName
 
             Return result
         End If
+        End SyncLock
 
     End Function
 
@@ -164,7 +174,7 @@ Public Class SystemName
             _cache.Keys.CopyTo(ks, 0)
 
             For Each s As String In ks
-                If (Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1))) > 1) Then
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1)))) > 1) Then
                     _cache.Remove(s)
                 End If
             Next
