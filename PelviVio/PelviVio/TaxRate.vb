@@ -7,22 +7,25 @@ Public Class TaxRate
     Private _time As Integer = 10
     Private Shared _cache As Dictionary(Of String, TaxRate) = New Dictionary(Of String, TaxRate)()
     Public Overloads Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, TaxRate)()
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Overloads Function LoadTaxRateIDbyRate(TaxRate As Double, Optional byPass As Boolean = False) As Boolean
         Dim key As String = (TaxRate.ToString & "-") + CalcExpiration.ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadFromRawSql("Select * from TaxRate where TaxRate = {0}", TaxRate)
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -30,6 +33,7 @@ Public Class TaxRate
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     Function DataTable()
@@ -40,17 +44,18 @@ Public Class TaxRate
     Public Overloads Function LoadAll(Optional byPass As Boolean = False) As Boolean
         Dim key As String = "__Default__-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
 
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadAll()
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -58,6 +63,7 @@ Public Class TaxRate
             End If
             Return result
         End If
+        End SyncLock
     End Function
 
     Private Function CalcExpiration() As Integer
@@ -71,7 +77,7 @@ Public Class TaxRate
             _cache.Keys.CopyTo(ks, 0)
 
             For Each s As String In ks
-                If (Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1))) > 1) Then
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1)))) > 1) Then
                     _cache.Remove(s)
                 End If
             Next
