@@ -21,16 +21,17 @@ Public Class Tier
     Public Overloads Function LoadAll(Optional byPass As Boolean = True) As Boolean
         Dim key As String = "__Default__-" + CalcExpiration.ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
         If _cache.ContainsKey(key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(key).DataTable, DataTable)
+            MyBase.DataTable = CType(_cache(key).DataTable, DataTable).Copy()
             Return (MyBase.DataTable.Rows.Count > 0)
         Else
             Dim result As Boolean = MyBase.LoadAll()
             If byPass = False Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -38,10 +39,13 @@ Public Class Tier
             End If
             Return result
         End If
+        End SyncLock
 
     End Function
     Public Overloads Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, Tier)()
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Private Function CalcExpiration() As Integer
@@ -55,7 +59,7 @@ Public Class Tier
             _cache.Keys.CopyTo(ks, 0)
 
             For Each s As String In ks
-                If (Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1))) > 1) Then
+                If (Math.Abs(Integer.Parse(CalcExpiration() - CDbl(s.Substring(s.LastIndexOf("-") + 1)))) > 1) Then
                     _cache.Remove(s)
                 End If
             Next
