@@ -327,6 +327,7 @@ Partial Public MustInherit Class _BidItems
 
 			' The table is filled on the first call that finds it empty and reused afterwards, so
 			' later calls cost a single lookup.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -502,6 +503,7 @@ Partial Public MustInherit Class _BidItems
 				ht(ShipTo) = _BidItems.ColumnNames.ShipTo
 
 			End If
+			End SyncLock
 
 			' A name with no entry, including one that differs only in case, makes the indexer
 			' return Nothing, and CStr passes that Nothing on instead of throwing. A columnName of
