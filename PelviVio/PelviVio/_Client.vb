@@ -2294,7 +2294,11 @@ Public MustInherit Class _Client
 			Dim sql As String = "Select MAX(ClientId) From Client"
 			Dim params As ListDictionary = Nothing
 		
-			Return CType(Me.LoadFromSqlScalar(sql, params, CommandType.Text, -1), Integer)
+			Dim result As Object = Me.LoadFromSqlScalar(sql, params, CommandType.Text, -1)
+			If result Is Nothing OrElse Convert.IsDBNull(result) Then
+				Return 0
+			End If
+			Return CType(result, Integer)
 		
 		End Function
 

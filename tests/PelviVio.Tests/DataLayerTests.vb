@@ -50,6 +50,7 @@ Public Class DataLayerTests
 
     <Fact>
     Public Sub HandWrittenFindersSelectTheirRows()
+        Assert.Equal(0, New Client().GetMaxClientId())
         Dim cli = NewClient("Harbor School")
         NewBid(cli.ClientId, "Gym")
         NewBid(cli.ClientId, "Hall")
