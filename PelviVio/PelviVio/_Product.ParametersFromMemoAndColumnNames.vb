@@ -996,6 +996,7 @@ Partial Public MustInherit Class _Product
         Shared Function ToPropertyName(ByVal columnName As String) As String
 
             ' The table is filled on the first call only and reused by all later calls.
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ' A Hashtable with no comparer matches string keys by ordinal, case-sensitive
@@ -1122,6 +1123,7 @@ Partial Public MustInherit Class _Product
                 ht(QBOId) = QBOId
 
             End If
+            End SyncLock
             ' A missing key makes the indexer return Nothing, and CType passes Nothing through as
             ' a null String. Callers must handle Nothing rather than expect an exception.
             Return CType(ht(columnName), String)
