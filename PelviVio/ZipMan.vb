@@ -37,7 +37,7 @@ Public Class ZipMan
     ''' <returns>Uncompressed data in byte array</returns>
     Public Function Decompress(ByVal data As Byte()) As Byte()
         Dim stream As System.IO.MemoryStream
-        Dim gzipStream As System.IO.Stream
+        Dim gzipStream As System.IO.Stream = Nothing
         Try
             stream = New System.IO.MemoryStream(data)
             gzipStream = Nothing
@@ -46,6 +46,8 @@ Public Class ZipMan
             Return ExtractBytesFromStream(gzipStream, data.Length)
         Catch Ex As Exception
             Return Nothing
+        Finally
+            If gzipStream IsNot Nothing Then gzipStream.Close()
         End Try
     End Function
     ''' <summary>
