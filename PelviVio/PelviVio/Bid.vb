@@ -14,7 +14,9 @@ Public Class Bid
 
 
     Public Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, Bid)()
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Sub ClearUpdatedRecords()
@@ -757,6 +759,7 @@ Public Class Bid
 
     Public Function LoadByBidId(ByVal BidId As Integer, Optional ByVal bypass As Boolean = False) As Boolean
         Dim keystr As String = (BidId.ToString & "-F-" & CalcExpiration().ToString)
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -766,12 +769,13 @@ Public Class Bid
         Else
             Dim rtn As Boolean = Me.LoadByPrimaryKey(BidId)
             If Not bypass Then
-                _cache.Add(keystr, Me)
+                _cache.Add(keystr, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(keystr) Then _cache.Remove(keystr)
             End If
             Return rtn
         End If
+        End SyncLock
     End Function
 
     Private Function CalcExpiration() As Integer
@@ -786,7 +790,7 @@ Public Class Bid
 
             For Each searchKey As String In keys
 
-                If Integer.Parse(CStr(CalcExpiration() - CDbl(searchKey.Substring(searchKey.LastIndexOf("-") + 1)))) > 1 Then
+                If Math.Abs(Integer.Parse(CStr(CalcExpiration() - CDbl(searchKey.Substring(searchKey.LastIndexOf("-") + 1))))) > 1 Then
                     _cache.Remove(searchKey)
                 End If
             Next

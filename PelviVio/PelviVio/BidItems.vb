@@ -17,7 +17,9 @@ Public Class BidItems
     ''' Empties the cache for every instance, so the next load of each key goes to the database.
     ''' </summary>
     Public Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, BidItems)
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -106,8 +108,9 @@ Public Class BidItems
     ''' is null or zero are left out.
     ''' </summary>
     Private Function LoadByBidId(ByVal BidId As Integer, ByVal filterEmptyUnitPrice As Boolean, Optional ByVal byPass As Boolean = False)
-        Dim selfKey As String = BidId.ToString() + "-F-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = BidId.ToString() + If(filterEmptyUnitPrice, "-FP-", "-F-") + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -135,7 +138,7 @@ Public Class BidItems
             ' lookup above missed, because a present key without byPass returns early;
             ' Dictionary.Add would throw on a key it already holds.
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -144,6 +147,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByBidId(ByVal BidId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
@@ -156,6 +160,7 @@ Public Class BidItems
     Public Function LoadByBidItemIdToAssetToken(ByVal BidItemId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
         Dim selfKey As String = BidItemId.ToString() + "-Asset-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -169,7 +174,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("SELECT*, (SELECT [dbo].HasBidRoomNote(BidId, RoomName)) AS HasRoomNote_C, (SELECT [dbo].HasBidItemPurchaseNote(BidItemId)) AS HasPurchaseNote_C FROM BidItems where BidItemId= {0} ORDER BY RoomPrintPos", BidItemId)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -178,6 +183,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -187,6 +193,7 @@ Public Class BidItems
 
         Dim selfKey As String = BidId.ToString() + "_V-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -201,7 +208,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where BidId = {0} Order By RoomPrintPos", BidId)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -210,6 +217,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByMultiBidIdProductModel(ByVal aBidId() As Integer, ByVal aProductModel() As String) As Boolean
@@ -240,8 +248,9 @@ Public Class BidItems
 
         ' The room name goes into the key as is. The bucket is still the last "-" part even when
         ' the name itself contains "-".
-        Dim selfKey As String = iBidId.ToString() + "-" + sRoomName + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = iBidId.ToString() + "-Room:" + sRoomName + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -256,7 +265,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where BidId = {0} And RoomName = {1}", iBidId, sRoomName)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -265,12 +274,14 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByModelName(ByVal iBidId As Integer, ByVal sModelName As String, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = iBidId.ToString() + "-" + sModelName + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = iBidId.ToString() + "-Model:" + sModelName + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -285,7 +296,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where BidId = {0} And ProductModel = {1}", iBidId, sModelName)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -294,6 +305,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -301,8 +313,9 @@ Public Class BidItems
     ''' </summary>
     Public Function LoadByRoomName(ByVal sRoomName As String, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = sRoomName + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = "Room:" + sRoomName + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -316,7 +329,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where RoomName = {0} Order By ProductModel", sRoomName)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -325,12 +338,14 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadBySystemCode(ByVal sSystemCode As String, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = sSystemCode + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = "System:" + sSystemCode + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -345,7 +360,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where SystemNameCode = {0} Order By ProductModel", sSystemCode)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -354,12 +369,14 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByBidIdSystemCode(ByVal iBidId As Integer, ByVal sSystemCode As String, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = iBidId.ToString() + "-" + sSystemCode + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = iBidId.ToString() + "-System:" + sSystemCode + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -374,7 +391,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where BidId = {0} and SystemNameCode = {1} Order By ProductModel", iBidId, sSystemCode)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -383,12 +400,14 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByProductModel(ByVal sProductModel As String, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = sProductModel + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = "Model:" + sProductModel + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -403,7 +422,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where ProductModel = {0} Order By ProductModel", sProductModel)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -412,12 +431,14 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByBidIdProductModel(ByVal iBidId As Integer, ByVal sProductModel As String, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = iBidId.ToString() + sProductModel + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = iBidId.ToString() + "-Model:" + sProductModel + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -432,7 +453,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql("Select * from BidItems where BidId = {0} And ProductModel = {1}", iBidId, sProductModel)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -441,6 +462,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByBidIdProductModelAssetToken(ByVal iBidId As Integer, ByVal sProductModel As String, sAssetToken As String, Optional ByVal byPass As Boolean = False) As Boolean
@@ -450,8 +472,9 @@ Public Class BidItems
 
 
     Public Function LoadByBidIdProductModelPhase(ByVal iBidId As Integer, ByVal sProductModel As String, ByVal sPhase As String, ByVal sJobLineStatus As String, Optional ByVal byPass As Boolean = False) As Boolean
-        Dim selfKey As String = String.Concat(iBidId.ToString(), sProductModel, "Phase", sPhase, "-", Me.CalcExpiration().ToString())
+        Dim selfKey As String = String.Concat(iBidId.ToString(), "-Model:", sProductModel, "-Phase:", sPhase, "-", Me.CalcExpiration().ToString())
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -467,7 +490,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql(sqlString, iBidId, sProductModel, sPhase)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -476,11 +499,13 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Public Function LoadByItemSupplier(ByVal ItemSupplier As String, ByVal JobFilter As Bid.JOB_FILTER_TYPE, Optional ByVal bidId As Integer = 0, Optional ByVal byPass As Boolean = False, Optional ByVal showClosed As Boolean = False) As Boolean
-        Dim selfKey As String = ItemSupplier + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = "Supplier:" + ItemSupplier + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -582,7 +607,7 @@ Public Class BidItems
             Dim status As Boolean = Me.LoadFromRawSql(sqlString)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -591,6 +616,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -684,6 +710,7 @@ Public Class BidItems
         Dim ret As Boolean = False
         Dim selfKey As String = BidId.ToString() + "-PrjSmryView-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -766,7 +793,7 @@ Public Class BidItems
             End If
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -775,6 +802,7 @@ Public Class BidItems
 
             Return ret
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -786,6 +814,7 @@ Public Class BidItems
 
         Dim selfKey As String = BidId.ToString() + "PrjDtlView-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -842,7 +871,7 @@ Public Class BidItems
             Dim retnStatus As Boolean = Me.LoadFromRawSql(SqlString, BidId)
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -851,6 +880,7 @@ Public Class BidItems
 
             Return retnStatus
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -1067,6 +1097,7 @@ Public Class BidItems
         ' it.
         Dim selfKey As String = "__Default__" + "-" + Me.CalcExpiration().ToString()
 
+        SyncLock _cache
         If _cache.Count > 0 Then
             Me.RemoveByTime()
         End If
@@ -1082,7 +1113,7 @@ Public Class BidItems
             Dim status As Boolean = MyBase.LoadAll()
 
             If Not byPass Then
-                _cache.Add(selfKey, Me)
+                _cache.Add(selfKey, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(selfKey) Then
                     _cache.Remove(selfKey)
@@ -1091,6 +1122,7 @@ Public Class BidItems
 
             Return status
         End If
+        End SyncLock
     End Function
 
     Private Function CalcExpiration() As Integer
@@ -1116,10 +1148,10 @@ Public Class BidItems
                 Dim str As String = currentKey.Substring(pos)
                 ' The bucket is read back from the text after the last "-" in each key, so every
                 ' key has to end with "-" and the bucket number. An entry is dropped once the
-                ' current bucket is two or more past its own. Lookups only ever build keys with
+                ' current bucket is two or more past its own, or behind it after midnight. Lookups only ever build keys with
                 ' the current bucket, so an entry from an earlier bucket is never served; it only
                 ' stays in the dictionary until this sweep removes it.
-                If Integer.Parse(Me.CalcExpiration() - str) > 1 Then
+                If Math.Abs(Integer.Parse(Me.CalcExpiration() - str)) > 1 Then
                     _cache.Remove(currentKey)
                 End If
             Next

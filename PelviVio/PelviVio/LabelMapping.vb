@@ -17,7 +17,9 @@ Public Class LabelMapping
     Private _time As Integer = 10 'number of minutes
 
     Public Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, LabelMapping)
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     ' *  LoadBySrcTable 
@@ -50,11 +52,12 @@ Public Class LabelMapping
         ' key, which forces a fresh load.
         Dim key As String = ItemContainer & "-" & CalcExpiration().ToString
         ' Pruning runs before the lookup so that entries from earlier slots do not pile up.
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
-            ' The cached table object itself is assigned, not a copy, so rows the caller edits
-            ' show up in later hits for this key.
-            MyBase.DataTable = _cache.Item(key).DataTable()
+            ' A copy of the cached table is assigned, so rows the caller edits do not show up in
+            ' later hits for this key.
+            MyBase.DataTable = _cache.Item(key).DataTable().Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             ' byPass always reads the database and leaves nothing cached for this key, so the next
@@ -63,30 +66,33 @@ Public Class LabelMapping
             If Not (byPass) Then
                 ' This branch runs with byPass False only when the key was absent, so Add meets no
                 ' duplicate in sequential use.
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
     ' *  LoadByItemContainerItemName 
     Public Function LoadByItemContainerItemName(ByVal ItemContainer As String, ByVal ItemName As String, Optional ByVal byPass As Boolean = False) As Boolean
-        Dim key As String = ItemContainer & ItemName & "-" & CalcExpiration().ToString
+        Dim key As String = ItemContainer & "|" & ItemName & "-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
-            MyBase.DataTable = _cache.Item(key).DataTable()
+            MyBase.DataTable = _cache.Item(key).DataTable().Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim b As Boolean = MyBase.LoadFromRawSql("Select * from LabelMapping where [ItemContainer]={0} And [ItemName]={1}", ItemContainer, ItemName)
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
     ' *  ResetAll 
@@ -143,19 +149,21 @@ Public Class LabelMapping
     Public Function LoadAll(Optional ByVal byPass As Boolean = False) As Boolean
         ' "__Default__" marks the entry holding the whole table.
         Dim key As String = "__Default__-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
-            MyBase.DataTable = _cache.Item(key).DataTable()
+            MyBase.DataTable = _cache.Item(key).DataTable().Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim b As Boolean = MyBase.LoadAll()
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
 #Region "Cache helpers"
@@ -179,9 +187,9 @@ Public Class LabelMapping
             _cache.Keys.CopyTo(keys, 0)
             For Each z As String In keys
                 ' Entries from the current or previous slot (difference 0 or 1) are kept, and
-                ' older ones are removed. LastIndexOf reads only the text after the final dash, so
+                ' older ones, or ones from before midnight, are removed. LastIndexOf reads only the text after the final dash, so
                 ' dashes inside the lookup value are harmless.
-                If Integer.Parse(CalcExpiration - z.Substring(z.LastIndexOf("-") + 1)) > 1 Then
+                If Math.Abs(Integer.Parse(CalcExpiration - z.Substring(z.LastIndexOf("-") + 1))) > 1 Then
                     _cache.Remove(z)
                 End If
             Next

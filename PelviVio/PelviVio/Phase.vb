@@ -2,19 +2,21 @@ Imports PelviVio.Data
 Namespace PelviVio
 ''' <summary>
 ''' Work phases with rate and cost, cached like LabelMapping with keys of the form
-''' "&lt;value&gt;-&lt;slot&gt;".
+''' "&lt;value&gt;-&lt;slot&gt;", the value led by "Display:", "Existing:" or "Active:" except for key names.
 ''' </summary>
 Public Class Phase
     Inherits Global.PelviVio.Data._Phase
 
     ''' <summary>
-    ''' Shared across instances. A cached instance that loads again changes what later hits copy.
+    ''' Shared across instances. Each entry holds its own copy of the loaded rows.
     ''' </summary>
     Private Shared _cache As New Dictionary(Of String, Phase)
     Private _time As Integer = 10 'number of minutes
 
     Public Shared Sub ClearCache()
-        _cache = New Dictionary(Of String, Phase)
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     Public Function DataTable()
@@ -27,6 +29,7 @@ Public Class Phase
     ''' <param name="KeyName">KeyName</param>
     Public Function LoadByKeyName(KeyName As String, Optional ByVal byPass As Boolean = False) As Boolean
         Dim key As String = KeyName & "-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
             ' A copy is handed out, so the caller's edits never alter the cached table.
@@ -37,12 +40,13 @@ Public Class Phase
             ' Not byPass here means the key was absent, so Add finds no duplicate in sequential
             ' use.
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -50,7 +54,8 @@ Public Class Phase
     ''' </summary>
     ''' <param name="DisplayName">DisplayName </param>
     Public Function LoadByDisplayName(DisplayName As String, Optional ByVal byPass As Boolean = False) As Boolean
-        Dim key As String = DisplayName & "-" & CalcExpiration().ToString
+        Dim key As String = "Display:" & DisplayName & "-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
@@ -58,19 +63,21 @@ Public Class Phase
         Else
             Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where [DisplayName]={0}", DisplayName)
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
     ''' TO GET THE RECORD IF ALREADY EXIST.
     ''' </summary>
     Public Function GetExistingPhase(id As Integer, DisplayName As String, rate As Decimal, cost As Decimal, Optional ByVal byPass As Boolean = False) As Boolean
-        Dim key As String = DisplayName & "-" & CalcExpiration().ToString
+        Dim key As String = "Existing:" & DisplayName & "-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
@@ -78,19 +85,21 @@ Public Class Phase
         Else
             Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where PhaseId={0} AND UPPER([DisplayName])=UPPER({1}) AND Rate={2} AND Cost={3}", id, DisplayName, rate, cost)
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
     ''' LOAD phase BY ACTIVE FLAG
     ''' </summary>
     Public Function LoadByIsActive(IsActive As Boolean, Optional ByVal byPass As Boolean = False) As Boolean
-        Dim key As String = IsActive.ToString() & "-" & CalcExpiration().ToString
+        Dim key As String = "Active:" & IsActive.ToString() & "-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
@@ -100,12 +109,13 @@ Public Class Phase
             ' that have no flag.
             Dim b As Boolean = MyBase.LoadFromRawSql("Select * from Phase where IsNull([IsActive], 0)={0}", IsActive)
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -129,6 +139,7 @@ Public Class Phase
     ' *  Page Phase load all
     Public Function LoadAll(Optional ByVal byPass As Boolean = False) As Boolean
         Dim key As String = "__Default__-" & CalcExpiration().ToString
+        SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
             MyBase.DataTable = _cache.Item(key).DataTable().Copy
@@ -136,12 +147,13 @@ Public Class Phase
         Else
             Dim b As Boolean = MyBase.LoadAll()
             If Not (byPass) Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             ElseIf _cache.ContainsKey(key) Then 'for byPass = True -- remove the current entry
                 _cache.Remove(key)
             End If
             Return b
         End If
+        End SyncLock
     End Function
 
 #Region "Cache helpers"
@@ -164,8 +176,8 @@ Public Class Phase
             _cache.Keys.CopyTo(keys, 0)
             For Each z As String In keys
                 ' Entries from the current slot and the one before survive; anything two or more
-                ' slots old is removed.
-                If Integer.Parse(CalcExpiration - z.Substring(z.LastIndexOf("-") + 1)) > 1 Then
+                ' slots old, or from before midnight, is removed.
+                If Math.Abs(Integer.Parse(CalcExpiration - z.Substring(z.LastIndexOf("-") + 1))) > 1 Then
                     _cache.Remove(z)
                 End If
             Next

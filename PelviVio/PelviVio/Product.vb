@@ -12,7 +12,9 @@ Namespace PelviVio
 		Private Shared _cache As Dictionary(Of String, Product) = New Dictionary(Of String, Product)
 
 		Public Shared Sub ClearCache()
-			_cache = New Dictionary(Of String, Product)()
+			SyncLock _cache
+				_cache.Clear()
+			End SyncLock
 		End Sub
 
 		Public ReadOnly Property LinkedProducts As Product
@@ -31,6 +33,7 @@ Namespace PelviVio
 		Public Overloads Function LoadByModel(ByVal Model As String, Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = Model + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -38,14 +41,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select * from Product where Model = {0}", Model)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -54,11 +57,13 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Overloads Function LoadByBidId(ByVal bidId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "bid" + bidId.ToString() + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -66,14 +71,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("SELECT * FROM Product WHERE Model IN (Select ProductModel from BidItems WHERE BidId = {0})", bidId)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -82,12 +87,14 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Overloads Function LoadByModelMulti(ByVal Model As String, Optional ByVal byPass As Boolean = False) As Boolean
-			Dim query As String = String.Format("Select * from Product where Model in ({0})", Model)
+			Dim query As String = String.Format("Select * from Product where Model in ({0})", If(String.IsNullOrWhiteSpace(Model), "NULL", Model))
 			Dim key As String = "in" + Model + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -95,14 +102,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql(query)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -111,6 +118,7 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Function LoadByModelDescription(ByVal Model As String, ByVal Desc As String) As Boolean
@@ -175,6 +183,7 @@ Namespace PelviVio
 		Public Overloads Function LoadByCatTree_V(Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "_CatTree_V-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -182,14 +191,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select * From ProductByCategory_V Where ISNULL(Visible,0) = 0")
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -198,11 +207,13 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Overloads Function LoadByMFGName(ByVal MFGName As String, Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "LoadByMFGName - " + MFGName + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -210,14 +221,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select * from Product where MFGName = {0} Order by Model", MFGName)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -226,6 +237,7 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Function LoadUniqueMfgName_V() As Boolean
@@ -233,8 +245,9 @@ Namespace PelviVio
 		End Function
 
 		Public Overloads Function LoadBySystemCode(ByVal SystemNameCode As String, Optional ByVal byPass As Boolean = False) As Boolean
-			Dim key As String = SystemNameCode + "-" + CalcExpiration().ToString()
+			Dim key As String = "System:" + SystemNameCode + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -242,14 +255,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select * from Product where SystemNameCode = {0} Order By Model", SystemNameCode)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -258,6 +271,7 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Function LoadByMfgNameNumber(ByVal MFGName As String, ByVal MFGNumber As String, Optional ByVal byPass As Boolean = False) As Boolean
@@ -265,20 +279,21 @@ Namespace PelviVio
 
 			Dim key As String = MFGName + "_" + MFGNumber + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			Try
 				If _cache.Count > 0 Then
 					RemoveByTime()
 				End If
 
 				If _cache.ContainsKey(key) AndAlso Not byPass Then
-					MyBase.DataTable = _cache(key).DataTable()
+					MyBase.DataTable = _cache(key).DataTable().Copy()
 					Return (MyBase.DataTable.Rows.Count > 0)
 
 				Else
 					isSuccess = LoadFromRawSql("SELECT * from Product WHERE (MFGNumber = {0} Or Model = {0}) And MFGName = {1}", MFGNumber, MFGName)
 
 					If Not byPass Then
-						_cache.Add(key, Me)
+						_cache.Add(key, CacheCopy(Me))
 
 					ElseIf _cache.ContainsKey(key) Then
 						_cache.Remove(key)
@@ -291,11 +306,13 @@ Namespace PelviVio
 			End Try
 
 			Return isSuccess
+			End SyncLock
 		End Function
 
 		Public Overloads Function LoadByUPC(ByVal upc As String, Optional ByVal byPass As Boolean = False) As Boolean
-			Dim key As String = upc + "-" + CalcExpiration().ToString()
+			Dim key As String = "UPC:" + upc + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -303,14 +320,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select * from Product where UPC = {0}", upc)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -319,6 +336,7 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Overloads Function LoadByIsExRate(ByVal IsExRate As Boolean) As Boolean
@@ -641,6 +659,7 @@ Namespace PelviVio
 
 			Dim key As String = "AllNoImage-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -665,7 +684,7 @@ Namespace PelviVio
 
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -674,11 +693,13 @@ Namespace PelviVio
 			End If
 
 			Return isSuccess
+			End SyncLock
 		End Function
 
 		Public Overloads Function GetProduct(ByVal ProductId As Integer, Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "GetProduct-" + ProductId.ToString() + "-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -686,14 +707,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadByPrimaryKey(ProductId)
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -702,6 +723,7 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Function LoadSelectedProducts(ByVal productIds As List(Of Integer)) As Boolean
@@ -713,6 +735,7 @@ Namespace PelviVio
 		Public Overloads Function LoadAllForChecking_V(Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "AllForChecking-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -720,14 +743,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select * From ProductForChecking_V")
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -736,11 +759,13 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Overloads Function LoadAllLite(Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "AllNoImageLite-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
@@ -748,14 +773,14 @@ Namespace PelviVio
 			Dim success As Boolean
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				success = (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				success = LoadFromRawSql("Select  model, mfgname, description, ProductId, AdHocBidId From ProductNoImage_V")
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -764,6 +789,7 @@ Namespace PelviVio
 			End If
 
 			Return success
+			End SyncLock
 		End Function
 
 		Public Function GetLastId() As Long
@@ -779,19 +805,20 @@ Namespace PelviVio
 		Public Overloads Function GetRecordCount(Optional ByVal byPass As Boolean = False) As Long
 			Dim key As String = "RcdCount-" + CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				Return RowCount
 
 			Else
 				LoadFromRawSql("SELECT * FROM ProductIdOnly_V WHERE ISNULL(AdHocBidId,0) = 0")
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -799,6 +826,7 @@ Namespace PelviVio
 
 				Return RowCount
 			End If
+			End SyncLock
 
 		End Function
 
@@ -990,19 +1018,20 @@ Namespace PelviVio
 		Public Overloads Function LoadAll(Optional ByVal byPass As Boolean = False) As Boolean
 			Dim key As String = "__Default__-" & CalcExpiration().ToString()
 
+			SyncLock _cache
 			If _cache.Count > 0 Then
 				RemoveByTime()
 			End If
 
 			If _cache.ContainsKey(key) AndAlso Not byPass Then
-				MyBase.DataTable = _cache(key).DataTable()
+				MyBase.DataTable = _cache(key).DataTable().Copy()
 				Return (MyBase.DataTable.Rows.Count > 0)
 
 			Else
 				Dim success As Boolean = MyBase.LoadAll()
 
 				If Not byPass Then
-					_cache.Add(key, Me)
+					_cache.Add(key, CacheCopy(Me))
 
 				ElseIf _cache.ContainsKey(key) Then
 					_cache.Remove(key)
@@ -1010,6 +1039,7 @@ Namespace PelviVio
 
 				Return success
 			End If
+			End SyncLock
 		End Function
 
 		Private Function CalcExpiration() As Integer
@@ -1025,7 +1055,7 @@ Namespace PelviVio
 					Dim val As Integer = Integer.Parse((CalcExpiration() - key.Substring(key.LastIndexOf("-") + 1)))
 
 					' expired
-					If val > 1 Then
+					If Math.Abs(val) > 1 Then
 						_cache.Remove(key)
 					End If
 				Next

@@ -9,13 +9,15 @@ Public Class UserSetting
     Inherits _UserSetting
 
     ''' <summary>
-    ''' Keys end in "-" plus the slot from CalcExpiration. Values are the loading objects
-    ''' themselves, not copies, so later edits to a stored object's table show up in later hits.
+    ''' Keys end in "-" plus the slot from CalcExpiration. Values hold their own copy of the loaded
+    ''' rows, so later loads or edits of the loading object do not show up in later hits.
     ''' </summary>
     Private Shared _cache As New Generic.Dictionary(Of String, UserSetting)
     Public Shared Sub ClearCache()
-        ' Swaps in a new dictionary, so each next load goes to the database.
-        _cache = New Generic.Dictionary(Of String, UserSetting)
+        ' Empties the dictionary, so each next load goes to the database.
+        SyncLock _cache
+            _cache.Clear()
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -58,6 +60,7 @@ Public Class UserSetting
         Dim Success As Boolean = False
 
         Dim key As String = UserId.ToString + ParamName + "-" + CalcExpiration().ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -89,7 +92,7 @@ Public Class UserSetting
             If Not byPass Then
                 ' With byPass False this branch runs only when ContainsKey found no entry, so Add
                 ' meets no duplicate.
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -98,6 +101,7 @@ Public Class UserSetting
 
             Return Success
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -108,6 +112,7 @@ Public Class UserSetting
                                            Optional ByVal Override As Boolean = False, Optional ByVal OverrideValue As String = "True") As Boolean
         Dim Success As Boolean = False
         Dim key As String = UserId.ToString + "-" + CalcExpiration().ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -129,7 +134,7 @@ Public Class UserSetting
             End If
 
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -138,6 +143,7 @@ Public Class UserSetting
 
             Return Success
         End If
+        End SyncLock
     End Function
     ''' <summary>
     ''' Same rules as LoadByUserIdParamName; key is ParamName directly followed by ParamValue, then
@@ -147,6 +153,7 @@ Public Class UserSetting
                                                         Optional ByVal Override As Boolean = False, Optional ByVal OverrideValue As String = "True") As Boolean
         Dim Success As Boolean = False
         Dim key As String = ParamName + ParamValue + "-" + CalcExpiration().ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -168,7 +175,7 @@ Public Class UserSetting
             End If
 
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -177,6 +184,7 @@ Public Class UserSetting
 
             Return Success
         End If
+        End SyncLock
     End Function
     ''' <summary>
     ''' Same rules; the whole table shares the key "__Default__-" plus slot. Without Override it
@@ -185,6 +193,7 @@ Public Class UserSetting
     Public Overloads Function LoadAll(Optional ByVal byPass As Boolean = False, Optional ByVal Edition As Integer = 0, Optional ByVal Override As Boolean = False, Optional ByVal OverrideValue As String = "True") As Boolean
         Dim Success As Boolean = False
         Dim key As String = "__Default__" + "-" + CalcExpiration().ToString()
+        SyncLock _cache
         If _cache.Count > 0 Then
             RemoveByTime()
         End If
@@ -206,7 +215,7 @@ Public Class UserSetting
 
 
             If Not byPass Then
-                _cache.Add(key, Me)
+                _cache.Add(key, CacheCopy(Me))
             Else
                 If _cache.ContainsKey(key) Then
                     _cache.Remove(key)
@@ -215,6 +224,7 @@ Public Class UserSetting
 
             Return Success
         End If
+        End SyncLock
     End Function
 
     ''' <summary>
@@ -237,8 +247,8 @@ Public Class UserSetting
             For Each key As String In keys
                 ' The slot is the text after the last "-", always the appended one since slots are
                 ' never negative. Entries more than one slot behind go: at slot 141, 139 is
-                ' removed and 140 stays.
-                If Integer.Parse(CStr(CalcExpiration() - CDbl(key.Substring(key.LastIndexOf("-") + 1)))) > 1 Then
+                ' removed and 140 stays. After midnight, at slot 0, 143 goes too.
+                If Math.Abs(Integer.Parse(CStr(CalcExpiration() - CDbl(key.Substring(key.LastIndexOf("-") + 1))))) > 1 Then
                     _cache.Remove(key)
                 End If
             Next
