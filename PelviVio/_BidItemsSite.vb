@@ -1052,6 +1052,7 @@ Public MustInherit Class _BidItemsSite
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -1073,6 +1074,7 @@ Public MustInherit Class _BidItemsSite
 				ht(ShipToText) = ShipToText
 
 			End If
+			End SyncLock
 			Return CType(ht(columnName), String)
 			
 		End Function
@@ -1107,6 +1109,7 @@ Public MustInherit Class _BidItemsSite
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -1128,6 +1131,7 @@ Public MustInherit Class _BidItemsSite
 				ht(ShipToText) = ShipToText
 
 			End If
+			End SyncLock
 			Return CType(ht(propertyName), String)
 			
 		End Function

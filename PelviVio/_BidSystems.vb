@@ -566,6 +566,7 @@ Public MustInherit Class _BidSystems
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -576,6 +577,7 @@ Public MustInherit Class _BidSystems
 				ht(Rank) = _BidSystems.PropertyNames.Rank
 
 			End If			
+			End SyncLock
 			
 			Return CType(ht(columnName),String)
 
@@ -600,6 +602,7 @@ Public MustInherit Class _BidSystems
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -610,6 +613,7 @@ Public MustInherit Class _BidSystems
 				ht(Rank) = _BidSystems.ColumnNames.Rank
 
 			End If			
+			End SyncLock
 			
 			Return CType(ht(propertyName),String)
 

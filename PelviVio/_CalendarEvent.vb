@@ -338,6 +338,7 @@ Public MustInherit Class _CalendarEvent
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -347,6 +348,7 @@ Public MustInherit Class _CalendarEvent
 				ht(Description) = _CalendarEvent.PropertyNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -365,6 +367,7 @@ Public MustInherit Class _CalendarEvent
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -374,6 +377,7 @@ Public MustInherit Class _CalendarEvent
 				ht(Description) = _CalendarEvent.ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -903,6 +903,7 @@ Public MustInherit Class _CalendarEventLog
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -921,6 +922,7 @@ Public MustInherit Class _CalendarEventLog
 				ht(UpdateBy) = _CalendarEventLog.PropertyNames.UpdateBy
 
 			End If
+			End SyncLock
 			
 			' At present each column name maps to an identical property name. If a column is later
 			' renamed, its entry here and the matching entry in PropertyNames.ToColumnName must be
@@ -956,6 +958,7 @@ Public MustInherit Class _CalendarEventLog
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -974,6 +977,7 @@ Public MustInherit Class _CalendarEventLog
 				ht(UpdateBy) = _CalendarEventLog.ColumnNames.UpdateBy
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

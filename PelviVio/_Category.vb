@@ -911,6 +911,7 @@ Public MustInherit Class _Category
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -926,6 +927,7 @@ Public MustInherit Class _Category
 				ht(Description) = _Category.PropertyNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -960,6 +962,7 @@ Public MustInherit Class _Category
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -975,6 +978,7 @@ Public MustInherit Class _Category
 				ht(Description) = _Category.ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -518,6 +518,7 @@ Public MustInherit Class _DisplayLayout
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 	
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -529,6 +530,7 @@ Public MustInherit Class _DisplayLayout
 				ht(DisplaySetting) = _DisplayLayout.PropertyNames.DisplaySetting
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 					
@@ -554,6 +556,7 @@ Public MustInherit Class _DisplayLayout
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 	
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -565,6 +568,7 @@ Public MustInherit Class _DisplayLayout
 				ht(DisplaySetting) = _DisplayLayout.ColumnNames.DisplaySetting
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 					

@@ -395,6 +395,7 @@ Public MustInherit Class _GlobalSetting
 		''' </summary>
 		Public Shared Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -405,6 +406,7 @@ Public MustInherit Class _GlobalSetting
 				ht(Secure) = _GlobalSetting.PropertyNames.Secure
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -429,6 +431,7 @@ Public MustInherit Class _GlobalSetting
 		''' </summary>
 		Public Shared Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -439,6 +442,7 @@ Public MustInherit Class _GlobalSetting
 				ht(Secure) = _GlobalSetting.ColumnNames.Secure
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

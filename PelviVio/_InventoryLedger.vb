@@ -153,6 +153,7 @@ Public MustInherit Class _InventoryLedger
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
 			' The table is built on first use and kept for the life of the process.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -168,6 +169,7 @@ Public MustInherit Class _InventoryLedger
 				ht(Notes) = ColumnNames.Notes
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 
@@ -196,6 +198,7 @@ Public MustInherit Class _InventoryLedger
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -211,6 +214,7 @@ Public MustInherit Class _InventoryLedger
 				ht(Notes) = PropertyNames.Notes
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

@@ -459,6 +459,7 @@ Public MustInherit Class _JobBidDetail
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
             ' The shared map is built on the first call and kept for the life of the process.
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ht = New Hashtable
@@ -470,6 +471,7 @@ Public MustInherit Class _JobBidDetail
                 ht(JobNamelong) = _JobBidDetail.PropertyNames.JobNamelong
 
             End If
+            End SyncLock
 
             Return CType(ht(columnName), String)
 
@@ -495,6 +497,7 @@ Public MustInherit Class _JobBidDetail
         ''' </summary>
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ht = New Hashtable
@@ -506,6 +509,7 @@ Public MustInherit Class _JobBidDetail
                 ht(JobNamelong) = ColumnNames.JobNamelong
 
             End If
+            End SyncLock
 
             Return CType(ht(propertyName), String)
 

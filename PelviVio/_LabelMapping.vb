@@ -1143,6 +1143,7 @@ Public MustInherit Class _LabelMapping
         ''' </summary>
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -1160,6 +1161,7 @@ Public MustInherit Class _LabelMapping
                 ht(Description) = PropertyNames.Description
 
             End If
+            End SyncLock
 
             ' A missing key yields Nothing from the Hashtable, and CStr passes it through as
             ' Nothing rather than throwing.
@@ -1198,6 +1200,7 @@ Public MustInherit Class _LabelMapping
         ''' </summary>
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -1215,6 +1218,7 @@ Public MustInherit Class _LabelMapping
                 ht(Description) = ColumnNames.Description
 
             End If
+            End SyncLock
 
             Return CStr(ht(propertyName))
 

@@ -115,6 +115,7 @@ Public MustInherit Class _LinkedProduct
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName as String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing then
 					
 				ht = new Hashtable
@@ -128,6 +129,7 @@ Public MustInherit Class _LinkedProduct
 				ht(IsHide) = PropertyNames.IsHide
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -154,6 +156,7 @@ Public MustInherit Class _LinkedProduct
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName as String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing then
 					
 				ht = new Hashtable
@@ -167,6 +170,7 @@ Public MustInherit Class _LinkedProduct
 				ht(IsHide) = ColumnNames.IsHide
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -338,6 +338,7 @@ Public MustInherit Class _MfgNameMapping
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
 			' The table is built on the first call and shared by all instances afterwards.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -347,6 +348,7 @@ Public MustInherit Class _MfgNameMapping
 				ht(MfgId) = _MfgNameMapping.PropertyNames.MfgId
 			
 			End If
+			End SyncLock
 			
 			' A name that is not in the table gives Nothing.
 			Return CType(ht(columnName),String)
@@ -367,6 +369,7 @@ Public MustInherit Class _MfgNameMapping
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -376,6 +379,7 @@ Public MustInherit Class _MfgNameMapping
 				ht(MfgId) = _MfgNameMapping.ColumnNames.MfgId
 			
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName),String)
 

@@ -512,6 +512,7 @@ Public MustInherit Class _PriceLevel
 		''' </summary>
 		Public Shared Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -521,6 +522,7 @@ Public MustInherit Class _PriceLevel
 				ht(Description) = ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 				
@@ -543,6 +545,7 @@ Public MustInherit Class _PriceLevel
 		''' </summary>
 		Public Shared Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -552,6 +555,7 @@ Public MustInherit Class _PriceLevel
 				ht(Description) = _PriceLevel.ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 				

@@ -848,6 +848,7 @@ Public MustInherit Class _ProductSearchLog
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
 			' The table is built on the first call and shared by all later calls.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -861,6 +862,7 @@ Public MustInherit Class _ProductSearchLog
 				ht(FailurePoint) = _ProductSearchLog.PropertyNames.FailurePoint
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName),String)
 			
@@ -886,6 +888,7 @@ Public MustInherit Class _ProductSearchLog
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -899,6 +902,7 @@ Public MustInherit Class _ProductSearchLog
 				ht(FailurePoint) = _ProductSearchLog.ColumnNames.FailurePoint
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName),String)
 			

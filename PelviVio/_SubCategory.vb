@@ -158,6 +158,7 @@ Public MustInherit Class _SubCategory
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -173,6 +174,7 @@ Public MustInherit Class _SubCategory
 				ht(Description) = _SubCategory.PropertyNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -201,6 +203,7 @@ Public MustInherit Class _SubCategory
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -216,6 +219,7 @@ Public MustInherit Class _SubCategory
 				ht(Description) = _SubCategory.ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

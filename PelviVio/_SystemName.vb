@@ -451,6 +451,7 @@ Public MustInherit Class _SystemName
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -462,6 +463,7 @@ Public MustInherit Class _SystemName
 				ht(Description) = ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CStr(ht(columnName))
 			
@@ -486,6 +488,7 @@ Public MustInherit Class _SystemName
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -497,6 +500,7 @@ Public MustInherit Class _SystemName
 				ht(Description) = _SystemName.ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CStr(ht(propertyName))
 			

@@ -216,6 +216,7 @@ Public MustInherit Class _TaxRate
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -238,6 +239,7 @@ Public MustInherit Class _TaxRate
 				ht(QBfullNameD) = _TaxRate.PropertyNames.QBfullNameD
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -274,6 +276,7 @@ Public MustInherit Class _TaxRate
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -296,6 +299,7 @@ Public MustInherit Class _TaxRate
 				ht(QBfullNameD) = _TaxRate.ColumnNames.QBfullNameD
 
 			End If
+			End SyncLock
 
 			Return CType(ht(propertyName), String)
 

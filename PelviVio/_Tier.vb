@@ -331,6 +331,7 @@ Public MustInherit Class _Tier
 
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -340,6 +341,7 @@ Public MustInherit Class _Tier
 				ht(Description) = _Tier.PropertyNames.Description
 
 			End If
+			End SyncLock
 			
 			' A column name that is not in the table returns Nothing rather than throwing.
 			Return CType(ht(columnName), String)
@@ -359,6 +361,7 @@ Public MustInherit Class _Tier
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -368,6 +371,7 @@ Public MustInherit Class _Tier
 				ht(Description) = _Tier.ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			' A property name that is not in the table returns Nothing rather than throwing.
 			Return CType(ht(propertyName), String)

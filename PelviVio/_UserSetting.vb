@@ -599,6 +599,7 @@ Public MustInherit Class _UserSetting
 		Public Shared Function ToPropertyName(ByVal columnName As String) As String
 
 			' The table is built on the first call and reused after that.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				ht = new Hashtable()
 				
@@ -608,6 +609,7 @@ Public MustInherit Class _UserSetting
 				ht(ParamValue) = ColumnNames.ParamValue
 
 			End If
+			End SyncLock
 			Return CType(ht(columnName), String)
 		End Function
 		
@@ -629,6 +631,7 @@ Public MustInherit Class _UserSetting
 		''' </summary>
 		Public Shared Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				ht = new Hashtable()
 				
@@ -638,6 +641,7 @@ Public MustInherit Class _UserSetting
 				ht(ParamValue) = PropertyNames.ParamValue
 
 			End If
+			End SyncLock
 			Return CType(ht(propertyName), String)
 		End Function
 		

@@ -806,6 +806,7 @@ Public MustInherit Class _Address
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -825,6 +826,7 @@ Public MustInherit Class _Address
 				ht(CountryId) = _Address.PropertyNames.CountryId
 
 			End If
+			End SyncLock
 			
 			' The Hashtable uses case-sensitive string keys, so the column name must match the
 			' constants exactly.
@@ -862,6 +864,7 @@ Public MustInherit Class _Address
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -881,6 +884,7 @@ Public MustInherit Class _Address
 				ht(CountryId) = _Address.ColumnNames.CountryId
 
 			End If
+			End SyncLock
 			
 			Return CStr(ht(propertyName))
 

@@ -3059,6 +3059,7 @@ Public MustInherit Class _CachedClient
             ' The table is built on the first call and then kept in a Shared field for the life of
             ' the process. It is never rebuilt, so an entry added later has to go into this block
             ' to be found.
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -3110,6 +3111,7 @@ Public MustInherit Class _CachedClient
                 ht(CoContactPerson) = _CachedClient.PropertyNames.CoContactPerson
 
             End If
+            End SyncLock
 
             ' CType of a missing Hashtable entry gives Nothing, so callers must check for Nothing
             ' before using the result as a name.
@@ -3182,6 +3184,7 @@ Public MustInherit Class _CachedClient
 
             ' This class has its own Shared table, separate from the one in ColumnNames. The two
             ' are filled independently on first use.
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -3233,6 +3236,7 @@ Public MustInherit Class _CachedClient
                 ht(CoContactPerson) = _CachedClient.ColumnNames.CoContactPerson
 
             End If
+            End SyncLock
 
             ' An unknown or wrongly cased property name yields Nothing here, not an exception.
             Return CType(ht(propertyName), String)

@@ -377,6 +377,7 @@ Public MustInherit Class _Categorization
 		''' itself, and an unknown name gives Nothing.
 		''' </summary>
 		Public Shared Function ToPropertyName(ByVal columnName As String) As String
+		SyncLock GetType(ColumnNames)
 		If ht Is Nothing Then
 			ht = new Hashtable
 			ht(CategoryId) = ColumnNames.CategoryId
@@ -385,6 +386,7 @@ Public MustInherit Class _Categorization
 			ht(ObjectTypeId) = ColumnNames.ObjectTypeId
 			ht(CategorizationId) = ColumnNames.CategorizationId
 		End If
+		End SyncLock
 		Return CStr(ht(columnName))
 		End Function
 			
@@ -407,6 +409,7 @@ Public MustInherit Class _Categorization
 		''' Same identity map as ToPropertyName, built on first use; an unknown name gives Nothing.
 		''' </summary>
 		Public Shared Function ToColumnName(ByVal propertyName As String) As String
+		SyncLock GetType(PropertyNames)
 		If ht Is Nothing Then
 			ht = new Hashtable
 			ht(CategoryId) = PropertyNames.CategoryId
@@ -415,6 +418,7 @@ Public MustInherit Class _Categorization
 			ht(ObjectTypeId) = PropertyNames.ObjectTypeId
 			ht(CategorizationId) = PropertyNames.CategorizationId
 		End If
+		End SyncLock
 		Return CStr(ht(propertyName))
 		End Function			
 

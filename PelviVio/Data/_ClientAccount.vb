@@ -544,6 +544,7 @@ Public MustInherit Class _ClientAccount
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -557,6 +558,7 @@ Public MustInherit Class _ClientAccount
 				ht(Contact) = _ClientAccount.PropertyNames.Contact
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 
@@ -581,6 +583,7 @@ Public MustInherit Class _ClientAccount
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -594,6 +597,7 @@ Public MustInherit Class _ClientAccount
 				ht(Contact) = _ClientAccount.ColumnNames.Contact
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

@@ -351,6 +351,7 @@ Public MustInherit Class _ClientAddress
 			''' </summary>
 			Shared Public Function ToPropertyName(ByVal columnName As String) As String
   
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
   
 					ht = new Hashtable
@@ -359,6 +360,7 @@ Public MustInherit Class _ClientAddress
 					ht(AddressId) = _ClientAddress.PropertyNames.AddressId
 
 				End If
+				End SyncLock
   
 				Return CType(ht(columnName),String)
   
@@ -382,6 +384,7 @@ Public MustInherit Class _ClientAddress
 			''' </summary>
 			Shared Public Function ToColumnName(ByVal propertyName As String) As String
   
+				SyncLock GetType(PropertyNames)
 				If ht Is Nothing Then
   
 					ht = new Hashtable
@@ -390,6 +393,7 @@ Public MustInherit Class _ClientAddress
 					ht(AddressId) = _ClientAddress.ColumnNames.AddressId
 
 				End If
+				End SyncLock
   
 				Return CType(ht(propertyName),String)
   

@@ -396,6 +396,7 @@ Public MustInherit Class _ClientAttribute
 			''' </summary>
 			Shared Public Function ToPropertyName(ByVal columnName As String) As String
   
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
   
 					ht = new Hashtable
@@ -405,6 +406,7 @@ Public MustInherit Class _ClientAttribute
 					ht(Value) = _ClientAttribute.PropertyNames.Value
 
 				End If
+				End SyncLock
   
 				Return CType(ht(columnName),String)
   
@@ -429,6 +431,7 @@ Public MustInherit Class _ClientAttribute
 			''' </summary>
 			Shared Public Function ToColumnName(ByVal propertyName As String) As String
   
+				SyncLock GetType(PropertyNames)
 				If ht Is Nothing Then
   
 					ht = new Hashtable
@@ -438,6 +441,7 @@ Public MustInherit Class _ClientAttribute
 					ht(Value) = _ClientAttribute.ColumnNames.Value
 
 				End If
+				End SyncLock
   
 				Return CType(ht(propertyName),String)
   

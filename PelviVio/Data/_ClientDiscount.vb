@@ -345,6 +345,7 @@ Public MustInherit Class _ClientDiscount
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -354,6 +355,7 @@ Public MustInherit Class _ClientDiscount
 				ht(CustomerId) = _ClientDiscount.PropertyNames.CustomerId
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -376,6 +378,7 @@ Public MustInherit Class _ClientDiscount
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -385,6 +388,7 @@ Public MustInherit Class _ClientDiscount
 				ht(CustomerId) = _ClientDiscount.ColumnNames.CustomerId 
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -1145,6 +1145,7 @@ Public MustInherit Class _ClientPricing
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing then
 				
 				ht = new Hashtable
@@ -1162,6 +1163,7 @@ Public MustInherit Class _ClientPricing
 				ht(IsCostPriceLevel) = _ClientPricing.PropertyNames.IsCostPriceLevel
 
 			End If
+			End SyncLock
 			Return CType(ht(columnName), String)
 
 		End Function
@@ -1195,6 +1197,7 @@ Public MustInherit Class _ClientPricing
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing then
 				
 				ht = new Hashtable
@@ -1212,6 +1215,7 @@ Public MustInherit Class _ClientPricing
 				ht(IsCostPriceLevel) = _ClientPricing.ColumnNames.IsCostPriceLevel
 
 			End If
+			End SyncLock
 			Return CType(ht(propertyName), String)
 
 		End Function

@@ -629,6 +629,7 @@ Namespace Data
 
 				' The map is built once per process on first call and then shared. Keys are
 				' matched case-sensitively.
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
 					
 					ht = new Hashtable
@@ -640,6 +641,7 @@ Namespace Data
 					ht(Code) = _Country.PropertyNames.Code
 
 				End If
+				End SyncLock
 				
 				' An unknown column name is not in the map, so this returns Nothing rather than
 				' throwing.
@@ -674,6 +676,7 @@ Namespace Data
 
 			Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+				SyncLock GetType(PropertyNames)
 				If ht Is Nothing Then
 					
 					ht = new Hashtable
@@ -685,6 +688,7 @@ Namespace Data
 					ht(Code) = _Country.ColumnNames.Code
 
 				End If
+				End SyncLock
 				
 				' An unknown property name returns Nothing, as in ColumnNames.ToPropertyName.
 				Return CType(ht(propertyName),String)

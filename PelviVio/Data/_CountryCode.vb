@@ -483,6 +483,7 @@ Public MustInherit Class _CountryCode
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -492,6 +493,7 @@ Public MustInherit Class _CountryCode
 				ht(Code) = _CountryCode.PropertyNames.Code
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -514,6 +516,7 @@ Public MustInherit Class _CountryCode
 	    ''' </summary>
 	    Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -523,6 +526,7 @@ Public MustInherit Class _CountryCode
 				ht(Code) = _CountryCode.ColumnNames.Code
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -538,6 +538,7 @@ Public MustInherit Class _Log
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 							
 				ht = new Hashtable
@@ -551,6 +552,7 @@ Public MustInherit Class _Log
 				ht(Exception) = _Log.PropertyNames.Exception
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 
@@ -579,6 +581,7 @@ Public MustInherit Class _Log
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 							
 				ht = new Hashtable
@@ -592,6 +595,7 @@ Public MustInherit Class _Log
 				ht(Exception) = _Log.ColumnNames.Exception
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

@@ -424,6 +424,7 @@ Public MustInherit Class _Tax
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -432,6 +433,7 @@ Public MustInherit Class _Tax
 				ht(Name) = _Tax.PropertyNames.Name
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -447,6 +449,7 @@ Public MustInherit Class _Tax
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -455,6 +458,7 @@ Public MustInherit Class _Tax
 				ht(Name) = _Tax.ColumnNames.Name
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -425,6 +425,7 @@ Public MustInherit Class _TaxCategory
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -433,6 +434,7 @@ Public MustInherit Class _TaxCategory
 				ht(Name) = _TaxCategory.PropertyNames.Name
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -448,6 +450,7 @@ Public MustInherit Class _TaxCategory
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -456,6 +459,7 @@ Public MustInherit Class _TaxCategory
 				ht(Name) = _TaxCategory.ColumnNames.Name
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

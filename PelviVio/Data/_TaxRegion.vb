@@ -576,6 +576,7 @@ Public MustInherit Class _TaxRegion
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
             ' The lookup table is filled on the first call and kept for the life of the process.
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
                 ht = new Hashtable
                 
@@ -585,6 +586,7 @@ Public MustInherit Class _TaxRegion
                     ht(ZipPostalCode) = _TaxRegion.PropertyNames.ZipPostalCode
 
             End If
+            End SyncLock
             ' A name not in the table returns Nothing rather than throwing.
             Return CType(ht(columnName), String)
 
@@ -607,6 +609,7 @@ Public MustInherit Class _TaxRegion
 
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
                 ht = new Hashtable
                 
@@ -616,6 +619,7 @@ Public MustInherit Class _TaxRegion
                     ht(ZipPostalCode) = _TaxRegion.ColumnNames.ZipPostalCode
 
             End If
+            End SyncLock
             Return CType(ht(propertyName), String)
 
         End Function

@@ -433,6 +433,7 @@ Public MustInherit Class _TaxValue
 
 			' The map is built on the first call and then kept for the process, because the field
 			' is Shared.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -444,6 +445,7 @@ Public MustInherit Class _TaxValue
 				ht(TaxRegionId) = _TaxValue.PropertyNames.TaxRegionId
 
 			End If
+			End SyncLock
 			
 			' Returns Nothing for an unknown name. The Hashtable compares string keys
 			' case-sensitively, so "taxid" is not found.
@@ -467,6 +469,7 @@ Public MustInherit Class _TaxValue
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -478,6 +481,7 @@ Public MustInherit Class _TaxValue
 				ht(TaxRegionId) = _TaxValue.ColumnNames.TaxRegionId
 
 			End If
+			End SyncLock
 			
 			' Returns Nothing when the name is not one of the five property names, and the match
 			' is case-sensitive.

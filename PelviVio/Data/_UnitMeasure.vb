@@ -390,6 +390,7 @@ Public MustInherit Class _UnitMeasure
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -398,6 +399,7 @@ Public MustInherit Class _UnitMeasure
 				ht(UnitMeasureName) = _UnitMeasure.PropertyNames.UnitMeasureName
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -418,6 +420,7 @@ Public MustInherit Class _UnitMeasure
 	    ''' </summary>
 	    Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -426,6 +429,7 @@ Public MustInherit Class _UnitMeasure
 				ht(UnitMeasureName) = _UnitMeasure.ColumnNames.UnitMeasureName
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -273,6 +273,7 @@ Public MustInherit Class _Users
 
 			' The map is built on first use and then shared by all instances for the life of the
 			' process.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -300,6 +301,7 @@ Public MustInherit Class _Users
 				ht(UserPhone) = _Users.PropertyNames.UserPhone
 
 			End If
+			End SyncLock
 			
 			' The lookup is case-sensitive and returns Nothing for a name that is not listed, so
 			' "userid" gives Nothing.
@@ -343,6 +345,7 @@ Public MustInherit Class _Users
 		Shared Function ToColumnName(ByVal propertyName As String) As String
 
 			' Built once on first use and shared by all instances, like the map in ColumnNames.
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -370,6 +373,7 @@ Public MustInherit Class _Users
 				ht(UserPhone) = _Users.ColumnNames.UserPhone
 
 			End If
+			End SyncLock
 			
 			' The lookup is case-sensitive, and an unknown property name returns Nothing.
 			Return CType(ht(propertyName), String)

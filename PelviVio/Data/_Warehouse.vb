@@ -132,6 +132,7 @@ Public MustInherit Class _Warehouse
 			' The table is built on first use and kept for the life of the process. A name that is
 			' not in it returns Nothing, since the Hashtable indexer returns Nothing for a missing
 			' key. Lookups are case-sensitive, so "warehouseid" finds nothing.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -145,6 +146,7 @@ Public MustInherit Class _Warehouse
 				ht(AddressId) = _Warehouse.PropertyNames.AddressId
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -169,6 +171,7 @@ Public MustInherit Class _Warehouse
 
 			' Same lazy table as ToPropertyName, mapping in the opposite direction. An unknown or
 			' wrongly cased name returns Nothing.
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -182,6 +185,7 @@ Public MustInherit Class _Warehouse
 				ht(AddressId) = _Warehouse.ColumnNames.AddressId
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -112,6 +112,7 @@ Public MustInherit Class _ZipCode
 
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				' The map is built on first use and kept for the life of the process.
@@ -123,6 +124,7 @@ Public MustInherit Class _ZipCode
 				ht(City) = City			
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 		
@@ -142,6 +144,7 @@ Public MustInherit Class _ZipCode
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -152,6 +155,7 @@ Public MustInherit Class _ZipCode
 				ht(City) = City			
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 		

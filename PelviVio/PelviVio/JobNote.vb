@@ -426,6 +426,7 @@ Namespace PelviVio
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
 			' The lookup table is built on first use; an unknown column name returns Nothing.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -434,6 +435,7 @@ Namespace PelviVio
 				ht(Description) = _JobNote.PropertyNames.Description
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -452,6 +454,7 @@ Namespace PelviVio
 		
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -460,6 +463,7 @@ Namespace PelviVio
 				ht(Description) = ColumnNames.Description
 
 			End If
+			End SyncLock
 			
 			' Returns Nothing for a property name that is not listed.
 			Return CType(ht(propertyName), String)

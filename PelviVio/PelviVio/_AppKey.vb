@@ -131,6 +131,7 @@ Namespace PelviVio
 			''' </summary>
 			Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
 
 					ht = new Hashtable
@@ -144,6 +145,7 @@ Namespace PelviVio
 					ht(Trigger_BM_exe) = _AppKey.PropertyNames.Trigger_BM_exe
 
 				End If
+				End SyncLock
 				
 				Return CType(ht(columnName), String)
 				
@@ -171,6 +173,7 @@ Namespace PelviVio
 			''' </summary>
 			Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+				SyncLock GetType(PropertyNames)
 				If ht Is Nothing then
 				
 					ht = new Hashtable
@@ -184,6 +187,7 @@ Namespace PelviVio
 					ht(Trigger_BM_exe) = _AppKey.ColumnNames.Trigger_BM_exe
 
 				End If
+				End SyncLock
 				
 				Return CType(ht(propertyName), String)
 				

@@ -214,6 +214,7 @@ Partial Public MustInherit Class _Bid
 
 				' The table is filled only on the first call. Later calls skip this block and only
 				' do the lookup.
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
 
 					ht = new Hashtable
@@ -383,6 +384,7 @@ Partial Public MustInherit Class _Bid
 					ht(IsSurtaxOn) = _Bid.ColumnNames.IsSurtaxOn
 
 				End If
+				End SyncLock
 
 				' The lookup is case-sensitive, because a Hashtable built with the default
 				' constructor compares String keys by exact match. So ToPropertyName("totGrand")

@@ -26,6 +26,7 @@ Partial Public MustInherit Class _Bid
             ' The table is built on the first call and kept in the shared field for every later
             ' call. An entry added to the block below takes effect only when the table is built,
             ' which in a running process is the first call.
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ' The indexer assignments below replace an existing key instead of throwing as Add
@@ -198,6 +199,7 @@ Partial Public MustInherit Class _Bid
                 ht(IsSurtaxOn) = IsSurtaxOn
 
             End If
+            End SyncLock
 
             ' A name with no entry yields Nothing here, not an empty string and not an error,
             ' because the indexer returns Nothing and CStr passes it through. Code that builds SQL

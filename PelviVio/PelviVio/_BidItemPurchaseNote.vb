@@ -828,6 +828,7 @@ Public MustInherit Class _BidItemPurchaseNote
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -841,6 +842,7 @@ Public MustInherit Class _BidItemPurchaseNote
 				ht(ModifiedBy) = _BidItemPurchaseNote.PropertyNames.ModifiedBy
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 
@@ -863,6 +865,7 @@ Public MustInherit Class _BidItemPurchaseNote
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -876,6 +879,7 @@ Public MustInherit Class _BidItemPurchaseNote
 				ht(ModifiedBy) = _BidItemPurchaseNote.ColumnNames.ModifiedBy
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

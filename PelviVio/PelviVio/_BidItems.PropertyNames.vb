@@ -205,6 +205,7 @@ Partial Public MustInherit Class _BidItems
         Shared Function ToColumnName(ByVal propertyName As String) As String
             ' ht is Shared, so the table is built on the first call only. Every later call in the
             ' same AppDomain reuses it.
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
                 ' A default Hashtable compares String keys with String.Equals, which is ordinal
                 ' and case-sensitive. "unitprice" therefore does not match "UnitPrice".
@@ -391,6 +392,7 @@ Partial Public MustInherit Class _BidItems
                 ' added to this block, or it resolves to Nothing.
                 ht(PropertyNames.ShipTo) = PropertyNames.ShipTo
             End If
+            End SyncLock
             ' A misspelled or unmapped name comes back as Nothing here rather than raising an
             ' error. The failure shows up wherever the caller first uses the result.
             Return CType(ht(propertyName), String)

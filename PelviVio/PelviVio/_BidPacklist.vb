@@ -787,6 +787,7 @@ Public MustInherit Class _BidPacklist
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -803,6 +804,7 @@ Public MustInherit Class _BidPacklist
 					ht(ShippingNumber) = _BidPacklist.PropertyNames.ShippingNumber
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -837,6 +839,7 @@ Public MustInherit Class _BidPacklist
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -853,6 +856,7 @@ Public MustInherit Class _BidPacklist
 					ht(ShippingNumber) = _BidPacklist.ColumnNames.ShippingNumber
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -745,6 +745,7 @@ Public MustInherit Class _BidRoomNote
         ''' </summary>
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -757,6 +758,7 @@ Public MustInherit Class _BidRoomNote
                 ht(NotePosition) = ColumnNames.NotePosition
 
             End If
+            End SyncLock
 			
             Return CType(ht(columnName), String)
 			
@@ -782,6 +784,7 @@ Public MustInherit Class _BidRoomNote
         ''' </summary>
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -794,6 +797,7 @@ Public MustInherit Class _BidRoomNote
                 ht(NotePosition) = _BidRoomNote.ColumnNames.NotePosition
 
             End If
+            End SyncLock
 			
             Return CType(ht(propertyName), String)
 			

@@ -112,6 +112,7 @@ Public MustInherit Class _Campus
 			''' throwing. The table is filled on first call.
 			''' </summary>
 			Public Shared Function ToPropertyName(ByVal columnName As String) As String
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
 					ht = new Hashtable()
 					ht(ColumnNames.[CampusId]) = PropertyNames.[CampusId]
@@ -120,6 +121,7 @@ Public MustInherit Class _Campus
 					ht(ColumnNames.[CampusName]) = PropertyNames.[CampusName]
 					ht(ColumnNames.[Description]) = PropertyNames.[Description]
 				End If
+				End SyncLock
 				
 				Return CType(ht(columnName), String)
 			End Function
@@ -144,6 +146,7 @@ Public MustInherit Class _Campus
 			''' property and column names are spelled the same.
 			''' </summary>
 			Public Shared Function ToColumnName(ByVal propertyName As String) As String
+				SyncLock GetType(PropertyNames)
 				If ht Is Nothing Then
 					ht = new Hashtable()
 					ht(PropertyNames.[CampusId]) = ColumnNames.[CampusId]
@@ -152,6 +155,7 @@ Public MustInherit Class _Campus
 					ht(PropertyNames.[CampusName]) = ColumnNames.[CampusName]
 					ht(PropertyNames.[Description]) = ColumnNames.[Description]
 				End If
+				End SyncLock
 			
 				Return CType(ht(propertyName), String)
 			End Function

@@ -2856,6 +2856,7 @@ Public MustInherit Class _Client
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -2895,6 +2896,7 @@ Public MustInherit Class _Client
 				ht(CrmClientId) = _Client.PropertyNames.CrmClientId
 
 			End If
+			End SyncLock
 			
 			' CType of Nothing to String is Nothing, so a name missing from the table comes out as
 			' Nothing.
@@ -2954,6 +2956,7 @@ Public MustInherit Class _Client
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -2993,6 +2996,7 @@ Public MustInherit Class _Client
 				ht(CrmClientId) = ColumnNames.CrmClientId
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

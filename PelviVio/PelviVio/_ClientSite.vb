@@ -1010,6 +1010,7 @@ Public MustInherit Class _ClientSite
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -1034,6 +1035,7 @@ Public MustInherit Class _ClientSite
 				ht(ShipToText) = _ClientSite.ColumnNames.ShipToText
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -1075,6 +1077,7 @@ Public MustInherit Class _ClientSite
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -1099,6 +1102,7 @@ Public MustInherit Class _ClientSite
 				ht(ShipToText) = _ClientSite.PropertyNames.ShipToText
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -580,6 +580,7 @@ Public MustInherit Class _FolderPath
 
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -592,6 +593,7 @@ Public MustInherit Class _FolderPath
 				ht(PrivatePath) = _FolderPath.PropertyNames.PrivatePath
 
 			End If
+			End SyncLock
 			
 			' The Hashtable indexer returns Nothing for a key it does not hold, so an unknown
 			' column name yields Nothing rather than an error.
@@ -613,6 +615,7 @@ Public MustInherit Class _FolderPath
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -623,6 +626,7 @@ Public MustInherit Class _FolderPath
 				ht(PrivatePath) = _FolderPath.ColumnNames.PrivatePath
 
 			End If
+			End SyncLock
 			
 			' An unknown property name yields Nothing rather than an error.
 			Return CType(ht(propertyName), String)

@@ -397,6 +397,7 @@ Public MustInherit Class _GridManager
         ''' </summary>
         Shared Public Function ToPropertyName(ByVal colName As String) As String
 
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
                 ht = new Hashtable
                     ' Inside ColumnNames, the unqualified names refer to this class's own
@@ -408,6 +409,7 @@ Public MustInherit Class _GridManager
                     ht(IsVisible) = ColumnNames.IsVisible
 
             End If
+            End SyncLock
             Return CType(ht(colName), String)
 
         End Function
@@ -432,6 +434,7 @@ Public MustInherit Class _GridManager
         ''' </summary>
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
                 ht = new Hashtable
                     ' Inside PropertyNames, the unqualified keys refer to this class's constants,
@@ -443,6 +446,7 @@ Public MustInherit Class _GridManager
                     ht(IsVisible) = _GridManager.ColumnNames.IsVisible
 
             End If
+            End SyncLock
             Return CType(ht(propertyName), String)
 
         End Function

@@ -996,6 +996,7 @@ Public MustInherit Class _Inventory
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -1011,6 +1012,7 @@ Public MustInherit Class _Inventory
                 ht(QtyInstalled) = _Inventory.PropertyNames.QtyInstalled
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -1038,6 +1040,7 @@ Public MustInherit Class _Inventory
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -1053,6 +1056,7 @@ Public MustInherit Class _Inventory
                 ht(QtyInstalled) = _Inventory.ColumnNames.QtyInstalled
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

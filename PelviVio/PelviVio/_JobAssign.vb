@@ -138,6 +138,7 @@ Public MustInherit Class _JobAssign
 		 ''' </summary>
 		 Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -151,6 +152,7 @@ Public MustInherit Class _JobAssign
 				ht(AssignNotify) = _JobAssign.PropertyNames.AssignNotify
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -177,6 +179,7 @@ Public MustInherit Class _JobAssign
 		 ''' </summary>
 		 Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -190,6 +193,7 @@ Public MustInherit Class _JobAssign
 				ht(AssignNotify) = _JobAssign.ColumnNames.AssignNotify
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)			
 			

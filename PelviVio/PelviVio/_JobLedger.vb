@@ -1100,6 +1100,7 @@ Public MustInherit Class _JobLedger
 
 			' The table is filled on the first call and kept for the life of the process, shared
 			' by all instances.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 		
 				ht = new Hashtable
@@ -1118,6 +1119,7 @@ Public MustInherit Class _JobLedger
 				ht(Notes) = _JobLedger.PropertyNames.Notes
 
 			End If
+			End SyncLock
 			
 			' A name not in the table returns Nothing. Hashtable keys are case-sensitive by
 			' default, so "jobledgerid" also returns Nothing.
@@ -1151,6 +1153,7 @@ Public MustInherit Class _JobLedger
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -1169,6 +1172,7 @@ Public MustInherit Class _JobLedger
 				ht(Notes) = _JobLedger.ColumnNames.Notes
 
 			End If
+			End SyncLock
 			
 			' An unknown property name returns Nothing, not an exception. Column and property
 			' names are the same strings now; the two tables diverge only if one side is renamed.

@@ -115,6 +115,7 @@ Public MustInherit Class _JobLineStatus
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -125,6 +126,7 @@ Public MustInherit Class _JobLineStatus
 				ht(NoAction) = _JobLineStatus.PropertyNames.NoAction
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName),String)
 
@@ -149,6 +151,7 @@ Public MustInherit Class _JobLineStatus
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -159,6 +162,7 @@ Public MustInherit Class _JobLineStatus
 				ht(NoAction) = _JobLineStatus.ColumnNames.NoAction
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName),String)
 

@@ -351,6 +351,7 @@ Public MustInherit Class _JobStatus
 
 			' The map is built on first use. A name not in the map returns Nothing. Column and
 			' property names are identical here, so each known name maps to itself.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -361,6 +362,7 @@ Public MustInherit Class _JobStatus
 				ht(NoAction) = _JobStatus.PropertyNames.NoAction
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -381,6 +383,7 @@ Public MustInherit Class _JobStatus
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
 			' The map is built on first use. An unknown property name returns Nothing.
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -391,6 +394,7 @@ Public MustInherit Class _JobStatus
 				ht(NoAction) = _JobStatus.ColumnNames.NoAction
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -1084,6 +1084,7 @@ Public MustInherit Class _PatronInfo
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -1110,6 +1111,7 @@ Public MustInherit Class _PatronInfo
 				ht(UpdateProgressStatus) = _PatronInfo.PropertyNames.UpdateProgressStatus
 
 			End If
+			End SyncLock
 			
 			' A missing key gives Nothing from the Hashtable, and CType passes that through as a
 			' Nothing string.
@@ -1152,6 +1154,7 @@ Public MustInherit Class _PatronInfo
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -1175,6 +1178,7 @@ Public MustInherit Class _PatronInfo
 				ht(UpdateProgressStatus) = _PatronInfo.ColumnNames.UpdateProgressStatus
 
 			End If
+			End SyncLock
 			
 			' A missing key gives Nothing from the Hashtable, and CType passes that through as a
 			' Nothing string.

@@ -489,6 +489,7 @@ Public MustInherit Class _PaymentPlan
 
 			' The lookup table is built on the first call and kept in a shared field for every
 			' later call.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -502,6 +503,7 @@ Public MustInherit Class _PaymentPlan
 				ht(Status) = _PaymentPlan.PropertyNames.Status
 
 			End If
+			End SyncLock
 			
 			' Hashtable returns Nothing for a missing key, so an unknown column name gives
 			' Nothing, not an exception.
@@ -526,6 +528,7 @@ Public MustInherit Class _PaymentPlan
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable
@@ -539,6 +542,7 @@ Public MustInherit Class _PaymentPlan
 				ht(Status) = _PaymentPlan.ColumnNames.Status
 
 			End If
+			End SyncLock
 			
 			' An unknown property name gives Nothing here, as in ColumnNames.ToPropertyName.
 			Return CType(ht(propertyName), String)

@@ -369,6 +369,7 @@ Public MustInherit Class _PrintPreferences
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -379,6 +380,7 @@ Public MustInherit Class _PrintPreferences
 				ht(Document) = ColumnNames.Document
 
 			End If
+			End SyncLock
 			
 			Return CStr(ht(columnName))
 
@@ -403,6 +405,7 @@ Public MustInherit Class _PrintPreferences
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -413,6 +416,7 @@ Public MustInherit Class _PrintPreferences
 				ht(Document) = _PrintPreferences.ColumnNames.Document
 
 			End If
+			End SyncLock
 			
 			Return CStr(ht(propertyName))
 

@@ -152,6 +152,7 @@ Partial Public MustInherit Class _Product
 
             ' The table is built only when it is still Nothing, so all calls after the first go
             ' straight to the lookup.
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
                 ht = New Hashtable
 
@@ -275,6 +276,7 @@ Partial Public MustInherit Class _Product
                 ht(QBOId) = QBOId
 
             End If
+            End SyncLock
 
             ' A missing key reads back as Nothing, and CType turns that into a Nothing String.
             ' Callers must check for Nothing before putting the result into SQL text.

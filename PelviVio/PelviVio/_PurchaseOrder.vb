@@ -2111,6 +2111,7 @@ Public MustInherit Class _PurchaseOrder
         ''' </summary>
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing then
 
                 ht = new Hashtable
@@ -2142,6 +2143,7 @@ Public MustInherit Class _PurchaseOrder
                 ht(POAlternate) = _PurchaseOrder.PropertyNames.POAlternate
 
             End If
+            End SyncLock
             Return CType(ht(columnName), String)
 
         End Function
@@ -2187,6 +2189,7 @@ Public MustInherit Class _PurchaseOrder
         ''' </summary>
         Shared public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing then
 
                 ht = new Hashtable
@@ -2218,6 +2221,7 @@ Public MustInherit Class _PurchaseOrder
                 ht(POAlternate) = _PurchaseOrder.ColumnNames.POAlternate
 
             End If
+            End SyncLock
             Return CType(ht(propertyName), String)
 
         End Function

@@ -832,6 +832,7 @@ Public MustInherit Class _PurchaseOrderBatch
 
 			' The shared table is built on the first call and reused by every later call in the
 			' process.
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -846,6 +847,7 @@ Public MustInherit Class _PurchaseOrderBatch
 				ht(DeletedBy) = _PurchaseOrderBatch.PropertyNames.DeletedBy
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), string)
 
@@ -876,6 +878,7 @@ Public MustInherit Class _PurchaseOrderBatch
 		''' </summary>
 		Shared Public Function ToColumnName( propertyName As String ) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				
 				ht = new Hashtable
@@ -890,6 +893,7 @@ Public MustInherit Class _PurchaseOrderBatch
 				ht(DeletedBy) = _PurchaseOrderBatch.ColumnNames.DeletedBy
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), string)
 

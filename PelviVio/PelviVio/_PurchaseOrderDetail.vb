@@ -1754,6 +1754,7 @@ Public MustInherit Class _PurchaseOrderDetail
 
             ' The table is built on the first call and shared by all instances afterwards. A
             ' column added to ColumnNames needs its own line here, or its lookup returns Nothing.
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -1788,6 +1789,7 @@ Public MustInherit Class _PurchaseOrderDetail
                 ht(BackOrderQty) = _PurchaseOrderDetail.PropertyNames.BackOrderQty
 
 			End If
+            End SyncLock
 			
 			' Lookups are case-sensitive and return Nothing for an unknown name. For example, "id"
 			' or "Qty" gives Nothing, not an error, so callers must check the result.
@@ -1845,6 +1847,7 @@ Public MustInherit Class _PurchaseOrderDetail
 
             ' Built once on first use and shared. Every PropertyNames entry currently maps to an
             ' identical column name, so for the 28 known names the result equals the input.
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -1879,6 +1882,7 @@ Public MustInherit Class _PurchaseOrderDetail
                 ht(BackOrderQty) = _PurchaseOrderDetail.ColumnNames.BackOrderQty
 
 			End If
+            End SyncLock
 			
 			' Same rule as ToPropertyName: names are exact-case keys, and an unknown property name
 			' returns Nothing.

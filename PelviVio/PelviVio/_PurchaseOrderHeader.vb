@@ -282,6 +282,7 @@ Namespace PelviVio
 			''' </summary>
 			Public Shared Function ToPropertyName(ByVal columnName As String) As String
 
+				SyncLock GetType(ColumnNames)
 				If ht Is Nothing Then
 					
 					ht = new Hashtable
@@ -315,6 +316,7 @@ Namespace PelviVio
 					ht(DocPrinted) = _PurchaseOrderHeader.PropertyNames.DocPrinted
 
 				End If
+				End SyncLock
 				
 				Return CType(ht(columnName), String)
 				
@@ -368,6 +370,7 @@ Namespace PelviVio
 			''' </summary>
 			Public Shared Function ToColumnName(ByVal propertyName As String) As String
 			
+				SyncLock GetType(PropertyNames)
 				If ht Is Nothing Then 
 							
 					ht = new Hashtable
@@ -399,6 +402,7 @@ Namespace PelviVio
 					ht(DocPrinted) = _PurchaseOrderHeader.ColumnNames.DocPrinted
 
 				End If
+				End SyncLock
 				
 				Return CType(ht(propertyName), String)
 

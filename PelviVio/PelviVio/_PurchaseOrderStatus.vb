@@ -124,6 +124,7 @@ Public MustInherit Class _PurchaseOrderStatus
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -135,6 +136,7 @@ Public MustInherit Class _PurchaseOrderStatus
 				ht(AppCommand) = _PurchaseOrderStatus.PropertyNames.AppCommand
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 
@@ -159,6 +161,7 @@ Public MustInherit Class _PurchaseOrderStatus
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 			
 				ht = new Hashtable
@@ -170,6 +173,7 @@ Public MustInherit Class _PurchaseOrderStatus
 				ht(AppCommand) = _PurchaseOrderStatus.ColumnNames.AppCommand
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

@@ -509,6 +509,7 @@ Public MustInherit Class _QBOToken
         ''' </summary>
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
                 
                 ht = new Hashtable
@@ -521,6 +522,7 @@ Public MustInherit Class _QBOToken
                 ht(DataSource) = _QBOToken.PropertyNames.DataSource
 
             End If
+            End SyncLock
             
             Return CType(ht(columnName), String)
             
@@ -546,6 +548,7 @@ Public MustInherit Class _QBOToken
         ''' </summary>
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing then
                 
                 ht = new Hashtable
@@ -558,6 +561,7 @@ Public MustInherit Class _QBOToken
                 ht(DataSource) = _QBOToken.ColumnNames.DataSource
 
             End If
+            End SyncLock
             
             Return CType(ht(propertyName), String)
             

@@ -79,6 +79,7 @@ Public MustInherit Class _Role
 		''' </summary>
 		Public Shared Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 
 				ht = New Hashtable
@@ -87,6 +88,7 @@ Public MustInherit Class _Role
 				ht(RoleName) = _Role.PropertyNames.RoleName
 
 			End If
+			End SyncLock
 
 			Return CStr(ht(columnName))
 
@@ -108,6 +110,7 @@ Public MustInherit Class _Role
 		''' </summary>
 		Public Shared Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = New Hashtable
@@ -116,6 +119,7 @@ Public MustInherit Class _Role
 				ht(RoleName) = _Role.ColumnNames.RoleName
 
 			End If
+			End SyncLock
 
 			Return CStr(ht(propertyName))
 

@@ -373,6 +373,7 @@ Public MustInherit Class _RoomName
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -383,6 +384,7 @@ Public MustInherit Class _RoomName
 				ht(CampusId) = _RoomName.PropertyNames.CampusId
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -405,6 +407,7 @@ Public MustInherit Class _RoomName
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -415,6 +418,7 @@ Public MustInherit Class _RoomName
 				ht(CampusId) = _RoomName.ColumnNames.CampusId
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

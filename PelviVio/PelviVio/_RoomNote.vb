@@ -315,6 +315,7 @@ Public MustInherit Class _RoomNote
 		''' </summary>
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -324,6 +325,7 @@ Public MustInherit Class _RoomNote
 				ht(Summary) = _RoomNote.PropertyNames.Summary
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 			
@@ -345,6 +347,7 @@ Public MustInherit Class _RoomNote
 		''' </summary>
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 					
 				ht = new Hashtable
@@ -354,6 +357,7 @@ Public MustInherit Class _RoomNote
 				ht(Summary) = _RoomNote.ColumnNames.Summary
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 			

@@ -481,12 +481,14 @@ Public MustInherit Class _SalesStage
 		''' are the same here, so each entry maps a name to itself.
 		''' </summary>
 		Public Shared Function ToPropertyName(ByVal columnName As String) As String
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 				ht = New Hashtable
 				ht(SalesStageID) = SalesStageID
 				ht(SalesStage) = SalesStage
 				ht(Probability) = Probability
 			End If
+			End SyncLock
 			Return ht(columnName)
 		End Function
 
@@ -505,12 +507,14 @@ Public MustInherit Class _SalesStage
 		''' Same identity map in the other direction. Unknown names return Nothing.
 		''' </summary>
 		Public Shared Function ToColumnName(ByVal propertyName As String) As String
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 				ht = New Hashtable
 				ht(SalesStageID) = SalesStageID
 				ht(SalesStage) = SalesStage
 				ht(Probability) = Probability
 			End If
+			End SyncLock
 			Return ht(propertyName)
 		End Function
 

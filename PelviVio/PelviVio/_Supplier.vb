@@ -2151,6 +2151,7 @@ Public MustInherit Class _Supplier
             ''' </summary>
             Public Shared Function ToPropertyName(ByVal columnName as String) as String
 
+                SyncLock GetType(ColumnNames)
                 If _ht is Nothing Then
             
                     ' Filled on the first call and kept in a shared field. All instances and later
@@ -2184,6 +2185,7 @@ Public MustInherit Class _Supplier
                         _ht(Rank) = _Supplier.ColumnNames.Rank
 
                 End If
+                End SyncLock
                 
                 Return CType(_ht(columnName),String)
                 
@@ -2227,6 +2229,7 @@ Public MustInherit Class _Supplier
             ''' </summary>
             Public Shared Function ToColumnName(ByVal propertyName as String) as String
 
+                SyncLock GetType(PropertyNames)
                 If _ht is Nothing Then
             
                     _ht = new Hashtable
@@ -2258,6 +2261,7 @@ Public MustInherit Class _Supplier
                         _ht(Rank) = _Supplier.PropertyNames.Rank
 
                 End If
+                End SyncLock
                 
                 Return CType(_ht(propertyName),String)
                 

@@ -108,6 +108,7 @@ Public MustInherit Class _UserJobStatus
 
 		Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
+			SyncLock GetType(ColumnNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable()
@@ -121,6 +122,7 @@ Public MustInherit Class _UserJobStatus
 				ht(JobLineStatus) = _UserJobStatus.PropertyNames.JobLineStatus
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(columnName), String)
 
@@ -143,6 +145,7 @@ Public MustInherit Class _UserJobStatus
 
 		Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+			SyncLock GetType(PropertyNames)
 			If ht Is Nothing Then
 
 				ht = new Hashtable()
@@ -156,6 +159,7 @@ Public MustInherit Class _UserJobStatus
 				ht(JobLineStatus) = _UserJobStatus.ColumnNames.JobLineStatus
 
 			End If
+			End SyncLock
 			
 			Return CType(ht(propertyName), String)
 

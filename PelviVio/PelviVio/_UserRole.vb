@@ -529,6 +529,7 @@ Namespace PelviVio
 
                 ' The table is built on the first call and kept for the process. The Hashtable
                 ' compares keys case-sensitively, and an unknown column name returns Nothing.
+                SyncLock GetType(ColumnNames)
                 If ht Is Nothing Then
                     
                     ht = new Hashtable
@@ -538,6 +539,7 @@ Namespace PelviVio
                     ht(RoleId) = _UserRole.PropertyNames.RoleId
 
                 End If
+                End SyncLock
                 Return CType(ht(columnName), String)
 				
             End Function
@@ -558,6 +560,7 @@ Namespace PelviVio
 
                 ' The table is built on the first call. Lookups are case-sensitive, and an unknown
                 ' property name returns Nothing.
+                SyncLock GetType(PropertyNames)
                 If ht Is Nothing Then
                     
                     ht = new Hashtable
@@ -567,6 +570,7 @@ Namespace PelviVio
                     ht(RoleId) = _UserRole.ColumnNames.RoleId
 
                 End If
+                End SyncLock
                 Return CType(ht(propertyName), String)
 				
             End Function

@@ -840,6 +840,7 @@ Public MustInherit Class _UsersBid
         Shared Public Function ToPropertyName(ByVal columnName As String) As String
 
             ' The map is built on the first call and kept for the life of the process.
+            SyncLock GetType(ColumnNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -853,6 +854,7 @@ Public MustInherit Class _UsersBid
                 ht(IsOwner) = _UsersBid.PropertyNames.IsOwner
 
             End If
+            End SyncLock
 
             Return CType(ht(columnName),String)
 
@@ -879,6 +881,7 @@ Public MustInherit Class _UsersBid
 
         Shared Public Function ToColumnName(ByVal propertyName As String) As String
 
+            SyncLock GetType(PropertyNames)
             If ht Is Nothing Then
 
                 ht = new Hashtable
@@ -892,6 +895,7 @@ Public MustInherit Class _UsersBid
                 ht(IsOwner) = _UsersBid.ColumnNames.IsOwner
 
             End If
+            End SyncLock
 
             Return CType(ht(propertyName),String)
 
