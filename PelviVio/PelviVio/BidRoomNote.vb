@@ -36,7 +36,7 @@ Public Class BidRoomNote
 		' byPass forces a database read and removes any cached entry under this key instead of
 		' adding one.
 		If _cache.ContainsKey(key) AndAlso byPass = false Then
-			MyBase.DataTable = CType(_cache(key).DataTable(), System.Data.DataTable).Copy()
+			MyBase.DataTable = _cache(key).DataTable().Copy()
 			Return MyBase.DataTable.Rows.Count > 0
 		Else
 			Dim loaded As Boolean = Me.LoadFromRawSql("Select * from BidRoomNote where [BidNumber]={0}", BidId)
@@ -60,7 +60,7 @@ Public Class BidRoomNote
 		End If
 				
 		If _cache.ContainsKey(key) AndAlso byPass = false Then
-			MyBase.DataTable = CType(_cache(key).DataTable(), System.Data.DataTable).Copy()
+			MyBase.DataTable = _cache(key).DataTable().Copy()
 			Return MyBase.DataTable.Rows.Count > 0
 		Else
 			Dim loaded As Boolean = Me.LoadFromRawSql("Select * from BidRoomNote where [RoomName]={0}", RoomName)
@@ -84,7 +84,7 @@ Public Class BidRoomNote
 		End If
 				
 		If _cache.ContainsKey(key) AndAlso byPass = false Then
-			MyBase.DataTable = CType(_cache(key).DataTable(), System.Data.DataTable).Copy()
+			MyBase.DataTable = _cache(key).DataTable().Copy()
 			Return MyBase.DataTable.Rows.Count > 0
 		Else
 			Dim loaded As Boolean = Me.LoadFromRawSql("Select * from BidRoomNote where [BidNumber]={0} and [RoomName]={1}", BidId, RoomName)

@@ -28,7 +28,7 @@ Inherits _JobLineStatus
 
         SyncLock _cache
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = CType(_cache(key).DataTable, System.Data.DataTable).Copy()
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             ' On a cache hit, an empty cached table returns False.
             Return MyBase.DataTable.Rows.Count > 0
         Else
@@ -53,7 +53,7 @@ Inherits _JobLineStatus
 
         SyncLock _cache
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = CType(_cache(key).DataTable, System.Data.DataTable).Copy()
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = Me.LoadFromRawSql("Select * from JobLineStatus where NoAction={0}", NoAction)
@@ -76,7 +76,7 @@ Inherits _JobLineStatus
 
         SyncLock _cache
         If _cache.ContainsKey(key) AndAlso (Not byPass) Then
-            MyBase.DataTable = CType(_cache(key).DataTable, System.Data.DataTable).Copy()
+            MyBase.DataTable = _cache(key).DataTable.Copy()
             Return MyBase.DataTable.Rows.Count > 0
         Else
             Dim result = MyBase.LoadAll()

@@ -29,7 +29,7 @@ Public Class PaymentPlan
         If _cache.Count > 0 Then Me.RemoveByTime()
         SyncLock _cache
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(_key).DataTable, System.Data.DataTable).Copy()
+            MyBase.DataTable = _cache(_key).DataTable.Copy()
             r = MyBase.DataTable.Rows.Count > 0
         Else
             r = MyBase.LoadByPrimaryKey(PaymentPlanId.ToString) 'Aqui se carga
@@ -53,7 +53,7 @@ Public Class PaymentPlan
         If _cache.Count > 0 Then Me.RemoveByTime()
         SyncLock _cache
         If _cache.ContainsKey(_key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(_cache(_key).DataTable, System.Data.DataTable).Copy()
+            MyBase.DataTable = _cache(_key).DataTable.Copy()
             r = MyBase.DataTable.Rows.Count > 0
         Else
             r = MyBase.LoadFromRawSql("Select * from PaymentPlan WHERE BidId = " & BidId.ToString) 'Aqui se carga
@@ -77,7 +77,7 @@ Public Class PaymentPlan
         If Me._cache.Count > 0 Then Me.RemoveByTime()
         SyncLock Me._cache
         If Me._cache.ContainsKey(_key) AndAlso byPass = False Then
-            MyBase.DataTable = CType(Me._cache(_key).DataTable, System.Data.DataTable).Copy()
+            MyBase.DataTable = Me._cache(_key).DataTable.Copy()
             r = MyBase.DataTable.Rows.Count > 0
         Else
             r = MyBase.LoadAll
