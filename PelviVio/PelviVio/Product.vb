@@ -143,7 +143,7 @@ Namespace PelviVio
 				strSqlTop += " WHERE " & SearchString
 			End If
 
-			strSqlWhere = " ) X" & IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount & " AND " & (PageNum + 1) * TopCount, "")
+			strSqlWhere = " ) X" & IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount + 1 & " AND " & (PageNum + 1) * TopCount, "")
 
 			' Load Data Table
 			Return LoadFromRawSql(strSqlTop + strSqlWhere)
@@ -164,7 +164,7 @@ Namespace PelviVio
 						"(SELECT ROW_NUMBER() OVER(ORDER BY " & OrderBy & ") AS ROWID, * " & _
 						"FROM ProductNoImage_V "
 
-			If Not String.IsNullOrEmpty(SearchString) AndAlso SearchString.ToUpper().Contains("ADHOC") And Not SearchString.EndsWith("0") Then
+			If Not String.IsNullOrEmpty(SearchString) AndAlso SearchString.ToUpper().Contains("ADHOC") AndAlso Not SearchString.EndsWith("0") Then
 				strSqlTop += " WHERE (ISNULL([AdHocBidId], 0) <> 0)"
 			Else
 				strSqlTop += " WHERE (ISNULL([AdHocBidId], 0) = 0)"
@@ -174,7 +174,7 @@ Namespace PelviVio
 				strSqlTop += " AND " & SearchString
 			End If
 
-			strSqlWhere = " ) X" & IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount & " AND " & (PageNum + 1) * TopCount, "")
+			strSqlWhere = " ) X" & IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount + 1 & " AND " & (PageNum + 1) * TopCount, "")
 
 			' Load Data Table
 			Return LoadFromRawSql(strSqlTop + strSqlWhere)
@@ -505,7 +505,7 @@ Namespace PelviVio
 					 "FROM PRODUCT "
 
 			strSql &= " WHERE " & strSqlWhere & " ) X" & _
-					  IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount & " AND " & (PageNum + 1) * TopCount, "")
+					  IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount + 1 & " AND " & (PageNum + 1) * TopCount, "")
 
 			' Load Data Table
 			Return LoadFromRawSql(strSql)
@@ -550,7 +550,7 @@ Namespace PelviVio
 					 "FROM PRODUCT "
 
 			strSql &= " WHERE " & strSqlWhere & " ) X" & _
-					  IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount & " AND " & (PageNum + 1) * TopCount, "")
+					  IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount + 1 & " AND " & (PageNum + 1) * TopCount, "")
 
 			' Load Data Table
 			Return LoadFromRawSql(strSql)
@@ -593,7 +593,7 @@ Namespace PelviVio
 						   "FROM PRODUCT " & strSqlWhere
 
 			strSql &= " ) X" & _
-					  IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount & " AND " & (PageNum + 1) * TopCount, "")
+					  IIf(TopCount > 0, " WHERE ROWID BETWEEN " & PageNum * TopCount + 1 & " AND " & (PageNum + 1) * TopCount, "")
 
 			' Load Data Table
 			If useSearchValue Then
@@ -651,13 +651,13 @@ Namespace PelviVio
 		End Function
 
 		Public Function LoadAllFinder(ByVal SortColumn As String) As Boolean
-			Return LoadFromRawSql("Select ProductId, Model, MFGName, Description, IsDiscontinued, ChkUnitRecalc, IsNull(IsFavorite, 0) IsFavorite from Product a LEFT JOIN Inventory b ON a.Model = b.Model Order By " + SortColumn)
+			Return LoadFromRawSql("Select a.ProductId ProductId, a.Model Model, MFGName, Description, IsDiscontinued, ChkUnitRecalc, IsNull(IsFavorite, 0) IsFavorite from Product a LEFT JOIN Inventory b ON a.Model = b.Model Order By " + SortColumn)
 		End Function
 
 		Public Overloads Function LoadAllNoImage_V(Optional ByVal byPass As Boolean = False, Optional ByVal topFilter As Integer = 0, Optional colFilter As String = "") As Boolean
 			Dim isSuccess As Boolean = False
 
-			Dim key As String = "AllNoImage-" + CalcExpiration().ToString()
+			Dim key As String = "AllNoImage" + topFilter.ToString() + "|" + colFilter + "-" + CalcExpiration().ToString()
 
 			SyncLock _cache
 			If _cache.Count > 0 Then
