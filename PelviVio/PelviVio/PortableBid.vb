@@ -359,15 +359,15 @@ Namespace PelviVio
 		Private Function CreatePriceLevel(ByVal PriceLevelRate As Double, ByVal Name As String, ByVal Description As String) As Boolean
 
 			Dim _priceLevel As New PriceLevel
-			' Price levels are keyed by the rate itself. An existing level has its name and
-			' description replaced by the values passed in.
+			' Price levels are keyed by the rate itself. Only a new level takes the name and
+			' description passed in; an existing level keeps its own.
 			_priceLevel.LoadByPrimaryKey(PriceLevelRate)
 			If _priceLevel.RowCount = 0 Then
 				_priceLevel.AddNew()
+				_priceLevel.Name = Name
+				_priceLevel.Description = Description
 			End If
 			_priceLevel.PriceLevelRate = PriceLevelRate
-			_priceLevel.Name = Name
-			_priceLevel.Description = Description
 			_priceLevel.Save()
 			Return True
 		End Function
@@ -721,7 +721,7 @@ Namespace PelviVio
 							Catch ex As Exception
 							End Try
 							If cCol.ColumnName = "RoomName" Then
-								If CreateRoom(campusId, tblBidItems.RoomName) Then
+								If CreateRoom(campusId, tblBidItems.s_RoomName) Then
 									bRoomCreated = True
 								End If
 							End If
