@@ -1060,13 +1060,13 @@ Public Class Bid
 
     Public Function LoadByNextFollowup(ByVal startDate As Date, ByVal endDate As Date) As Boolean
 
-        Return Me.LoadFromRawSql(String.Format("select count(Stage) as Stage, Stage + ' - ' + convert(nvarchar, sum(isNull(targetbudget, 0)), 100) as StageName from [dbo].[Bid] where stage is not null and [ExpectedCloseDate] between '{0}' and '{1}' group by Stage", startDate.ToShortDateString(), endDate.ToShortDateString()))
+        Return Me.LoadFromRawSql("select count(Stage) as Stage, Stage + ' - ' + convert(nvarchar, sum(isNull(targetbudget, 0)), 100) as StageName from [dbo].[Bid] where stage is not null and [ExpectedCloseDate] between {0} and {1} group by Stage", startDate.Date, endDate.Date)
 
     End Function
 
     Public Function LoadBySalesman(ByVal salesman As String, ByVal startDate As Date, ByVal endDate As Date) As Boolean
 
-        Return Me.LoadFromRawSql(String.Format("select count(Stage) as Stage, Stage + ' - ' + convert(nvarchar, sum(isNull(targetbudget, 0)), 100) as StageName from [dbo].[Bid] where Salesman = {{0}} and stage is not null and [ExpectedCloseDate] between '{0}' and '{1}' group by Stage", startDate.ToShortDateString(), endDate.ToShortDateString()), salesman)
+        Return Me.LoadFromRawSql("select count(Stage) as Stage, Stage + ' - ' + convert(nvarchar, sum(isNull(targetbudget, 0)), 100) as StageName from [dbo].[Bid] where Salesman = {0} and stage is not null and [ExpectedCloseDate] between {1} and {2} group by Stage", salesman, startDate.Date, endDate.Date)
 
     End Function
 
