@@ -503,7 +503,7 @@ Public Class BidItems
     End Function
 
     Public Function LoadByItemSupplier(ByVal ItemSupplier As String, ByVal JobFilter As Bid.JOB_FILTER_TYPE, Optional ByVal bidId As Integer = 0, Optional ByVal byPass As Boolean = False, Optional ByVal showClosed As Boolean = False) As Boolean
-        Dim selfKey As String = "Supplier:" + ItemSupplier + "-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = "Supplier:" + ItemSupplier + "|" + JobFilter.ToString() + showClosed.ToString() + "-" + Me.CalcExpiration().ToString()
 
         SyncLock _cache
         If _cache.Count > 0 Then
@@ -708,7 +708,7 @@ Public Class BidItems
     ''' </summary>
     Public Function LoadByBidId_PrjSmryView(ByVal BidId As Integer, ByVal IsInventory As Boolean, Optional ByVal byPass As Boolean = False) As Boolean
         Dim ret As Boolean = False
-        Dim selfKey As String = BidId.ToString() + "-PrjSmryView-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = BidId.ToString() + "-PrjSmryView" + IsInventory.ToString() + "-" + Me.CalcExpiration().ToString()
 
         SyncLock _cache
         If _cache.Count > 0 Then
@@ -812,7 +812,7 @@ Public Class BidItems
     ''' </summary>
     Public Function LoadByBidId_PrjDtlView(ByVal BidId As Integer, ByVal IsInventory As Boolean, ByVal IsAssetTracking As Boolean, Optional ByVal byPass As Boolean = False) As Boolean
 
-        Dim selfKey As String = BidId.ToString() + "PrjDtlView-" + Me.CalcExpiration().ToString()
+        Dim selfKey As String = BidId.ToString() + "PrjDtlView" + IsInventory.ToString() + IsAssetTracking.ToString() + "-" + Me.CalcExpiration().ToString()
 
         SyncLock _cache
         If _cache.Count > 0 Then

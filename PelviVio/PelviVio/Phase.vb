@@ -76,7 +76,7 @@ Public Class Phase
     ''' TO GET THE RECORD IF ALREADY EXIST.
     ''' </summary>
     Public Function GetExistingPhase(id As Integer, DisplayName As String, rate As Decimal, cost As Decimal, Optional ByVal byPass As Boolean = False) As Boolean
-        Dim key As String = "Existing:" & DisplayName & "-" & CalcExpiration().ToString
+        Dim key As String = "Existing:" & id & "|" & DisplayName & "|" & rate & "|" & cost & "-" & CalcExpiration().ToString
         SyncLock _cache
         If _cache.Count > 0 Then RemoveByTime()
         If _cache.ContainsKey(key) AndAlso Not (byPass) Then
