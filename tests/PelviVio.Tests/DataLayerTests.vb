@@ -95,6 +95,20 @@ Public Class DataLayerTests
         grid.Save()
         Assert.True(New GridManager().LoadByFormOwnerGridName("O'Brien", "Bids", True))
         Assert.False(New GlobalSetting().LoadByParamName("RootPath", True))
+
+        For Each model In {"A1", "B2", "C3", "D4", "E5"}
+            Dim p As New Product
+            p.AddNew()
+            p.Model = model
+            p.Save()
+        Next
+        Dim page As New Product
+        Assert.True(page.LoadByPage("", 1, 2, "Model"))
+        Assert.Equal(2, page.RowCount)
+        Assert.Equal("C3", page.Model)
+        Dim finder As New Product
+        Assert.True(finder.LoadAllFinder("Model"))
+        Assert.Equal(5, finder.RowCount)
     End Sub
 
     <Fact>
@@ -138,6 +152,17 @@ Public Class DataLayerTests
         co.Save()
         Assert.True(New Company().LoadCompanyLocationByName("Main"))
         Assert.False(New Company().LoadByLocationCode("Main"))
+
+        ' A lookup whose other arguments differ is not answered from the first one's entry.
+        Phase.ClearCache()
+        Dim ph As New Phase
+        ph.AddNew()
+        ph.DisplayName = "Rough-in"
+        ph.Rate = 10D
+        ph.Cost = 5D
+        ph.Save()
+        Assert.False(New Phase().GetExistingPhase(ph.PhaseID, "Rough-in", 20D, 5D))
+        Assert.True(New Phase().GetExistingPhase(ph.PhaseID, "Rough-in", 10D, 5D))
     End Sub
 
     <Fact>
@@ -222,6 +247,11 @@ Public Class DataLayerTests
     Public Sub SavePortableBidStoresBidWithClientAndRollsBackOnError()
         Dim clientId, bidId As Integer
         Dim message As String = Nothing
+        Dim level As New PriceLevel
+        level.AddNew()
+        level.PriceLevelRate = 1D
+        level.Name = "Retail"
+        level.Save()
         Dim stored = Portable("Harbor School", True)
         Dim ok = stored.SavePortableBid(clientId, bidId, message)
         Assert.Equal("", message)
@@ -231,6 +261,8 @@ Public Class DataLayerTests
         Dim items As New BidItems
         items.LoadByBidId(bidId, True)
         Assert.Equal("SPK-200", items.ProductModel)
+        Assert.True(level.LoadByPrimaryKey(1D))
+        Assert.Equal("Retail", level.Name)
 
         ' A bid without a price level fails after its client and bid were written: both roll back.
         Assert.False(Portable("Bay Clinic", False).SavePortableBid(clientId, bidId, message))
