@@ -624,13 +624,13 @@ Public Class Bid
             subTotal = 0
             itemLabor = 0
             adjTaxable = 0
-            Dim iQty As Integer = 0
+            Dim iQty As Double = 0
 
             oBidItem.LoadByBidId(targetBidId, False)
             oBidItem.Rewind()
             While Not oBidItem.EOF
                 If Not oBidItem.IsOption Then
-                    iQty = Integer.Parse(CStr(oBidItem.Quantity))
+                    iQty = oBidItem.Quantity
 
                     'calc item
                     sumCable += oBidItem.ItemCable * iQty

@@ -899,7 +899,7 @@ Public Class BidItems
         End If
 
         If (Not String.IsNullOrEmpty(Location)) Then
-            strLocation = String.Format(" AND b.Location ='{0}'", Location)
+            strLocation = String.Format(" AND b.Location ='{0}'", Replace(Location, "'", "''"))
         End If
 
         If (BidId > 0) Then
@@ -969,8 +969,8 @@ Public Class BidItems
                                   "INNER JOIN PurchaseOrderDetail pod ON pod.POHeaderID = poh.ID AND ISNULL(pod.IsDeleted, 0) = 0 AND ISNULL(pod.POStatusID, -1) <> 99 " + vbNewLine +
                                   "WHERE ISNULL(poh.IsDeleted, 0) = 0 AND ISNULL(poh.POStatusID, -1) <> 99) AS pohd " + vbNewLine +
                                   "ON bi.BidItemId = pohd.BidItemId " + vbNewLine +
-                                  "WHERE {0} {1}" + vbNewLine +
-                                  "ORDER BY b.JobNameLong, bi.RoomPrintPos, bi.SystemPrintPos, bi.Counter", strJobfilter, strClosedStatus)
+                                  "WHERE {0} {1}{2}" + vbNewLine +
+                                  "ORDER BY b.JobNameLong, bi.RoomPrintPos, bi.SystemPrintPos, bi.Counter", strJobfilter, strClosedStatus, strLocation)
 
         ' pohd joins one row per live PO detail, so an item that sits on two POs comes back twice.
         ' Headers and details with status 99, and deleted ones, are ignored. ItemSupplier shows

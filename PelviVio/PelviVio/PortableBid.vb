@@ -479,8 +479,8 @@ Namespace PelviVio
 					tblTaxRate.AddNew()
 					tblTaxRate.TaxRate = dblValue
 					tblTaxRate.TaxRateID = defaultTaxRateID
+					tblTaxRate.Description = tblBid.s_TaxRate
 				End If
-				tblTaxRate.Description = tblBid.s_TaxRate
 				CreateTaxRate(tblTaxRate)
 			End If
 
@@ -496,8 +496,8 @@ Namespace PelviVio
 					tblTaxRate.AddNew()
 					tblTaxRate.TaxRate = dblValue
 					tblTaxRate.TaxRateID = defaultTaxRateID
+					tblTaxRate.Description = tblBid.s_LaborTax
 				End If
-				tblTaxRate.Description = tblBid.s_LaborTax
 				CreateTaxRate(tblTaxRate)
 			End If
 			'// GST rate
@@ -512,8 +512,8 @@ Namespace PelviVio
 					tblTaxRate.AddNew()
 					tblTaxRate.TaxRate = dblValue
 					tblTaxRate.TaxRateID = defaultTaxRateID
+					tblTaxRate.Description = tblBid.s_GSTRate
 				End If
-				tblTaxRate.Description = tblBid.s_GSTRate
 				CreateTaxRate(tblTaxRate)
 			End If
 

@@ -893,7 +893,7 @@ Namespace PelviVio
 					Product.Model = Left(ProductData.Trim, Indexleft) & ModelNumber.ToString & "}"
 				Else
 					Dim ModelNumber As Integer
-					Dim ProductData As String = LoadProductBylinkedParent(Left(Product.Model, 21))
+					Dim ProductData As String = LoadProductBylinkedParent(Product.Model.Trim & "{")
 					Indexleft = ProductData.LastIndexOf("{")
 					If Indexleft > 0 Then
 						Indexleft += 1

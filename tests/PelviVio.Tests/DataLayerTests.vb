@@ -109,6 +109,19 @@ Public Class DataLayerTests
         Dim finder As New Product
         Assert.True(finder.LoadAllFinder("Model"))
         Assert.Equal(5, finder.RowCount)
+
+        ' A linked item takes the next number after the parent's own linked items only.
+        Dim parent As New Product
+        parent.AddNew()
+        parent.Model = "SPK-200"
+        parent.Save()
+        Assert.True(New Product().CreateParentLinkedItem(parent.ProductId))
+        Dim wide As New Product
+        wide.AddNew()
+        wide.Model = "SPK-200W"
+        wide.Save()
+        Assert.True(New Product().CreateParentLinkedItem(parent.ProductId))
+        Assert.True(New Product().LoadByModel("SPK-200{2}", True))
     End Sub
 
     <Fact>
@@ -223,6 +236,21 @@ Public Class DataLayerTests
         Dim copiedSystem As New BidSystems
         copiedSystem.LoadByBidId(copy.BidId)
         Assert.Equal("AUD", copiedSystem.SystemNameCode)
+
+        ' With prices updated, the copy's totals are counted again, part quantities included.
+        Dim cable As New Product
+        cable.AddNew()
+        cable.Model = "CBL-10"
+        cable.CableHard = 2D
+        cable.Save()
+        items.AddNew()
+        items.BidId = bid.BidId
+        items.ProductModel = "CBL-10"
+        items.Quantity = 2.5
+        items.Save()
+        Dim priced As New Bid
+        Assert.True(priced.DuplicateBid(bid.BidId, other.ClientId, "Gym priced", True, True, True, False, False, False, False))
+        Assert.Equal(5D, priced.TotCable)
     End Sub
 
     Private Shared Function Portable(clientName As String, withPriceLevel As Boolean) As PortableBid
@@ -252,7 +280,13 @@ Public Class DataLayerTests
         level.PriceLevelRate = 1D
         level.Name = "Retail"
         level.Save()
+        Dim rate As New TaxRate
+        rate.AddNew()
+        rate.TaxRate = 8.25D
+        rate.Description = "County"
+        rate.Save()
         Dim stored = Portable("Harbor School", True)
+        stored.Bid.TaxRate = 8.25D
         Dim ok = stored.SavePortableBid(clientId, bidId, message)
         Assert.Equal("", message)
         Assert.True(ok)
@@ -263,6 +297,8 @@ Public Class DataLayerTests
         Assert.Equal("SPK-200", items.ProductModel)
         Assert.True(level.LoadByPrimaryKey(1D))
         Assert.Equal("Retail", level.Name)
+        Assert.True(rate.LoadByPrimaryKey(rate.TaxRateID))
+        Assert.Equal("County", rate.Description)
 
         ' A bid without a price level fails after its client and bid were written: both roll back.
         Assert.False(Portable("Bay Clinic", False).SavePortableBid(clientId, bidId, message))
